@@ -1151,7 +1151,7 @@ Public Class Client
             Return _clientCustomDate1
         End Get
         Set(value As Date)
-            SetPropertyValue("CLientCustomDate1", _clientCustomDate1, value)
+            SetPropertyValue("ClientCustomDate1", _clientCustomDate1, value)
         End Set
     End Property
 

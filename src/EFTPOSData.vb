@@ -114,7 +114,7 @@ Public Class EFTPOSData
 			Return fGLGUID
 		End Get
 		Set(value As Guid)
-			SetPropertyValue("GLGuid", fGLGUID, value)
+			SetPropertyValue("GLGUID", fGLGUID, value)
 		End Set
 	End Property
 

@@ -72,7 +72,7 @@ Public Class HIServiceAuditLog
             Return fOperator
         End Get
         Set(ByVal Value As String)
-            SetPropertyValue("Operator", fOperator, Value)
+            SetPropertyValue("Operator_", fOperator, Value)
         End Set
     End Property
 

@@ -1156,7 +1156,7 @@ Public Class MedicareClaimHistory
             Return _assessmentNoteAssessor
         End Get
         Set(ByVal value As String)
-            SetPropertyValue(Of String)("AssessmentNoteAssessor", _assessmentNoteAssessor, value)
+            SetPropertyValue(Of String)("assessmentNoteAssessor", _assessmentNoteAssessor, value)
         End Set
     End Property
 
@@ -1166,7 +1166,7 @@ Public Class MedicareClaimHistory
             Return _assessmentNoteCode
         End Get
         Set(ByVal value As String)
-            SetPropertyValue(Of String)("AssessmentNoteCode", _assessmentNoteCode, value)
+            SetPropertyValue(Of String)("assessmentNoteCode", _assessmentNoteCode, value)
         End Set
     End Property
 
@@ -1176,7 +1176,7 @@ Public Class MedicareClaimHistory
             Return _assessmentNoteNote
         End Get
         Set(ByVal value As String)
-            SetPropertyValue(Of String)("AssessmentNoteNote", _assessmentNoteNote, value)
+            SetPropertyValue(Of String)("assessmentNoteNote", _assessmentNoteNote, value)
         End Set
     End Property
 
@@ -1186,7 +1186,7 @@ Public Class MedicareClaimHistory
             Return _benefitAssessor
         End Get
         Set(ByVal value As String)
-            SetPropertyValue(Of String)("BenefitAssessor", _benefitAssessor, value)
+            SetPropertyValue(Of String)("benefitAssessor", _benefitAssessor, value)
         End Set
     End Property
 

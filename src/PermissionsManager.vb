@@ -220,7 +220,7 @@ Public Class RolePermissions
             Return _Role
         End Get
         Set(value As Role)
-            SetPropertyValue(Of Role)("_Role", _Role, value)
+            SetPropertyValue(Of Role)("Role", _Role, value)
         End Set
     End Property
 

@@ -48,7 +48,7 @@ Public Class Postcode : Inherits MPBaseObject
             If _stateRegions Is Nothing Then
                 Return ""
             Else
-                Return _stateRegions.t
+                Return _stateRegions.StateRegion_
             End If
         End Get
     End Property

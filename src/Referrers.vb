@@ -401,7 +401,7 @@ Public Class Referrers
                 If IsNothing(Postcode.StateRegion) Then
                     Return Nothing
                 Else
-                    Return Postcode.StateRegion.t
+                    Return Postcode.StateRegion.StateRegion_
                 End If
 
             End If

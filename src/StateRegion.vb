@@ -24,9 +24,7 @@ Public Class StateRegion
             Return fStateRegion_
         End Get
         Set(ByVal value As String)
-            ' The change is reported under "StateRegion", the persisted column name held in
-            ' StateRegionFieldName, not under the property name StateRegion_.
-            SetPropertyValue("StateRegion", fStateRegion_, value)
+            SetPropertyValue("StateRegion_", fStateRegion_, value)
         End Set
     End Property
 

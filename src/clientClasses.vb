@@ -27,7 +27,7 @@ Public Class ClientMedicalConditions
 
         Set(ByVal value As MedicalConditions)
 
-            SetPropertyValue("MedicalConditions", fMedicalConditions, value)
+            SetPropertyValue("MedicalCondition", fMedicalConditions, value)
 
         End Set
     End Property
