@@ -721,7 +721,8 @@ Namespace DevExpress.Data.Filtering
                     If TryParseDate(text, d) Then y = d
                 ElseIf TypeOf x Is Boolean Then
                     Dim bv As Boolean
-                    If Boolean.TryParse(text.Trim(), bv) Then y = bv Else If text.Trim() = "0" OrElse text.Trim() = "1" Then y = (text.Trim() = "1")
+                    If Boolean.TryParse(text.Trim(), bv) Then y = bv
+                    If text.Trim() = "0" OrElse text.Trim() = "1" Then y = (text.Trim() = "1")
                 ElseIf IsNumber(x) Then
                     Dim n As Decimal
                     If Decimal.TryParse(text, NumberStyles.Number, CultureInfo.InvariantCulture, n) Then y = n

@@ -247,7 +247,7 @@ Namespace DevExpress.Xpo
                 ' New objects this one refers to are written first, as XPO does.
                 For Each m In info.Columns.Where(Function(c) c.ReferenceType IsNot Nothing)
                     Dim target = TryCast(m.GetValue(obj), PersistentBase)
-                    If target IsNot Nothing AndAlso target.IsNew AndAlso target.Session Is Me AndAlso Not (TypeOf Me Is UnitOfWork) Then Persist(target)
+                    If target IsNot Nothing AndAlso target.IsNew AndAlso target.Session Is Me Then Persist(target)
                 Next
                 obj.CallOnSaving()
                 Dim cols = info.Columns.Where(Function(c) Not (c Is key AndAlso obj.IsNew AndAlso info.KeyIsIdentity AndAlso CLng(XpoValues.ToDb(c.GetValue(obj))) = 0)).ToList()
