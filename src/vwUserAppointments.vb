@@ -30,7 +30,7 @@ Public Class vwUserAppointments
                 New ViewProperty("AppointmentEndTime", SortDirection.None, "[AppointmentEndTime]", False, True), _
                 New ViewProperty("AppointmentNotes", SortDirection.None, "[AppointmentNotes]", False, True), _
                 New ViewProperty("AppointmentCancelled", SortDirection.None, "[AppointmentCancelled]", False, True), _
-                New ViewProperty("ClientFirstLastName", SortDirection.None, "[ClientFirstLastName]", False, True)})
+                New ViewProperty("ClientFirstLastName", SortDirection.None, "[Client].[FirstName] + ' ' + [Client].[LastName]", False, True)})
         End With
         Return vw
 
