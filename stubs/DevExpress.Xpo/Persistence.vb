@@ -181,7 +181,10 @@ Namespace DevExpress.Xpo
 
         ''' <summary>One object per key: an object already in the session is reused, and refreshed from the row unless it holds unsaved changes.</summary>
         Private Function Materialize(info As XPClassInfo, row As Dictionary(Of String, Object)) As PersistentBase
-            Dim key = XpoValues.FromDb(row(info.KeyProperty.ColumnName), info.KeyProperty.MemberType)
+            Dim key = XpoValues.FromDb(row(info.KeyProperty.ColumnName), If(info.KeyProperty.ReferenceType Is Nothing, info.KeyProperty.MemberType,
+                                                                            XPClassInfo.GetInfo(info.KeyProperty.ReferenceType).KeyProperty.MemberType))
+            ' A key that is a reference (AppointmentReminder.Appointment) is the referenced object, as XPO gives it.
+            If info.KeyProperty.ReferenceType IsNot Nothing Then key = GetObjectByKey(info.KeyProperty.ReferenceType, key)
             Dim obj As PersistentBase = Nothing
             If _identity.TryGetValue(IdentityKey(info, key), obj) Then
                 If obj.IsDeleted OrElse obj.Modified Then Return obj
