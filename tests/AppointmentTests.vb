@@ -112,4 +112,25 @@ Public Class AppointmentTests
             Assert.Equal("Sub (Subby) Ject", appointment.Subject)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub AppointmentHoldsItsReminderAndDeletesItWithItself()
+        Dim key As Guid
+        Using uow As New UnitOfWork()
+            Dim appointment = Book(uow, New Client(uow) With {.FirstName = "Remind", .LastName = "Me"}, 1, New Date(2031, 7, 2, 9, 0, 0))
+            uow.CommitChanges()
+            Dim reminder As New AppointmentReminder(uow) With {.Appointment = appointment, .AppointmentSMSReminder = True}
+            uow.CommitChanges()
+            key = appointment.AppointmentGUID
+        End Using
+        Using uow As New UnitOfWork()
+            Dim appointment = uow.GetObjectByKey(Of Appointments)(key)
+            Assert.True(Assert.Single(appointment.AppointmentReminder).AppointmentSMSReminder)
+            appointment.Delete()
+            uow.CommitChanges()
+        End Using
+        Using session As New Session()
+            Assert.Null(session.GetObjectByKey(Of AppointmentReminder)(key))
+        End Using
+    End Sub
 End Class
