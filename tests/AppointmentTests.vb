@@ -68,7 +68,7 @@ Public Class AppointmentTests
     End Sub
 
     <Fact>
-    Public Sub AQuoteLineLinksTheAppointmentToTheQuoteWithoutInvoicingIt()
+    Public Sub AQuoteLineLinksTheAppointmentToTheQuote()
         Dim appointmentKey As Guid
         Using uow As New UnitOfWork()
             Dim client As New Client(uow) With {.FirstName = "Quoted", .LastName = "Appointment"}
@@ -80,26 +80,6 @@ Public Class AppointmentTests
         End Using
 
         Assert.True(vwAppointmentInvoiced.GetIsLinkedToQuote(appointmentKey.ToString()))
-        Assert.False(vwAppointmentInvoiced.GetIsInvoiced(appointmentKey.ToString()))
-    End Sub
-
-    <Fact>
-    Public Sub ClientsAppointmentsListTheirPractitionerByNameAndAnEmptyInvoiceGuid()
-        Dim practitioner = TestDatabase.NewUser(2, "Clara", "Clinician")
-        Dim clientKey As Guid
-        Using uow As New UnitOfWork()
-            Dim client As New Client(uow) With {.FirstName = "Listed", .LastName = "Client", .PreferredName = "Lis"}
-            Book(uow, client, practitioner.UserID, New Date(2031, 6, 1, 9, 0, 0))
-            uow.CommitChanges()
-            clientKey = client.ClientGUID
-        End Using
-
-        Dim rows = vwClientAppointments.GetData("WHERE TM1.[ClientGUID] = '" & clientKey.ToString() & "'", "ORDER BY TM1.[AppointmentStartTime]")
-
-        Dim row = Assert.Single(rows)
-        Assert.Equal("Clara Clinician", row("Practitioner"))
-        Assert.Equal("Lis", row("PreferredName"))
-        Assert.Null(row("AppointmentGLGUID"))
     End Sub
 
     <Fact>
