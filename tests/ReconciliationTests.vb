@@ -1,0 +1,95 @@
+Public Class ReconciliationTests
+    Private Shared ReadOnly Eftpos As Guid = Guid.Parse("11111111-1111-1111-1111-111111111111")
+
+    Public Sub New()
+        TestDatabase.EnsureReady()
+    End Sub
+
+    Private Shared Function Unique(prefix As String) As String
+        Return prefix & Guid.NewGuid().ToString("N").Substring(0, 9)
+    End Function
+
+    ''' <summary>A payment (ledger type 1) of the given type, with its terminal record when a merchant is given.</summary>
+    Private Shared Sub Pay(uow As UnitOfWork, client As Client, paymentType As Guid, amount As Decimal, time As Date, merchant As String)
+        Dim gl As New GeneralLedger(uow) With {.Client = client, .GLTransactionTypeID = 1, .GLAmount = amount, .GLPaymentTypeGUID = paymentType, .GLTransactionDateTime = time}
+        If merchant IsNot Nothing Then
+            Dim terminal As New EFTPOSData(uow) With {.ID = Guid.NewGuid().ToString(), .GLGUID = gl.GLGUID, .MerchantID = merchant, .TerminalID = "T1",
+                                                       .Amount = CDbl(amount), .TransactionDateTime = time, .TransactionType = "P", .CardType = "VISA"}
+        End If
+    End Sub
+
+    <Fact>
+    Public Sub EftposPaymentsInTheRangeReconcilePerMerchantAndSumPerPaymentType()
+        Dim day As New Date(2037, 7, 13)
+        Dim merchantA = Unique("A"), merchantB = Unique("B")
+        Dim cashName = Unique("Cash ")
+        Using uow As New UnitOfWork()
+            Dim client As New Client(uow) With {.FirstName = "Eftpos", .LastName = "Payer"}
+            Dim cash As New PaymentTypes(uow) With {.PaymentType = cashName}
+            Pay(uow, client, Eftpos, 10D, day.AddHours(9), merchantA)
+            Pay(uow, client, Eftpos, 5.5D, day.AddHours(15), merchantA)
+            Pay(uow, client, Eftpos, 7D, day.AddHours(-1), merchantA)
+            Pay(uow, client, Eftpos, 20D, day.AddHours(10), merchantB)
+            Pay(uow, client, cash.PaymentTypeGUID, 3D, day.AddHours(11), Nothing)
+            Pay(uow, client, cash.PaymentTypeGUID, 4D, day.AddDays(1), Nothing)
+            uow.CommitChanges()
+        End Using
+
+        Dim a = vwEFTPOSReconciliation.GetData("2037.07.13", "2037.07.14", merchantA)
+        Assert.Equal({10D, 5.5D}, a.Cast(Of DataViewRecord)().Select(Function(r) CDec(r("GLAmount"))).OrderByDescending(Function(x) x))
+        Assert.All(a.Cast(Of DataViewRecord)(), Sub(r) Assert.Equal({merchantA, "VISA", Eftpos.ToString()},
+                                                                    {CStr(r("MerchantID")), CStr(r("CardType")), r("GLPaymentTypeGUID").ToString()}))
+        Assert.Equal(20D, CDec(Assert.Single(vwEFTPOSReconciliation.GetData("2037.07.13", "2037.07.14", merchantB))("Amount")))
+
+        Dim sums = vwDailyTransactionSummary.GetData("2037.07.13", "2037.07.14").Cast(Of DataViewRecord)().ToList()
+        Assert.Equal(15.5D, CDec(Assert.Single(sums, Function(r) CStr(r("MerchantID")) = merchantA)("Amount")))
+        Assert.Equal(20D, CDec(Assert.Single(sums, Function(r) CStr(r("MerchantID")) = merchantB)("Amount")))
+        Assert.Equal(3D, CDec(Assert.Single(sums, Function(r) CStr(r("PaymentType")) = cashName)("Amount")))
+    End Sub
+
+    ''' <summary>An invoice (ledger type 2) of one item, part paid, with a claim made on the day.</summary>
+    Private Shared Function Claim(uow As UnitOfWork, merchant As String, price As Decimal, paid As Decimal, made As Date, reconStatus As String,
+                                  transactionID As String) As GeneralLedger
+        Dim client As New Client(uow) With {.FirstName = "Claiming", .LastName = transactionID}
+        Dim invoice As New GeneralLedger(uow) With {.Client = client, .GLTransactionTypeID = 2, .GLAmount = price, .GLTransactionDateTime = made}
+        Dim item As New InvoicesItems(uow) With {.GeneralLedger = invoice, .InvoiceItemSellPrice = price, .ItemQuantity = 1}
+        Dim payment As New GeneralLedger(uow) With {.Client = client, .GLTransactionTypeID = 1, .GLAmount = paid, .GLTransactionDateTime = made}
+        Dim link As New GeneralLedgerPayment(uow) With {.GLGUID = payment, .GLPaymentForGLGUID = invoice, .AmountPaid = paid}
+        Dim hfc As New HealthFundClaims(uow) With {.GeneralLedger = invoice, .ProviderMID = merchant, .TransactionID = transactionID,
+            .TransactionDateTime = made, .SettlementDateTime = made.AddDays(1), .TotalClaimAmount = price, .TotalRebateAmount = price / 2,
+            .TotalGapAmount = price / 2, .HealthFundName = "Fund", .ClaimStatus = "Settled", .ReconciliationClaimStatus = reconStatus,
+            .ResponseCodeDescription = "APPROVED", .Messages = {"first", "second"}}
+        Return invoice
+    End Function
+
+    <Fact>
+    Public Sub SettledAndUnpaidClaimsGiveTheirClaimAndPaymentRowsAndStatusTexts()
+        Dim day As New Date(2037, 8, 20, 9, 0, 0)
+        Dim merchant = Unique("H")
+        Dim unpaidKey, settledKey As Guid
+        Using uow As New UnitOfWork()
+            unpaidKey = Claim(uow, merchant, 100D, 40D, day, "PAY", "1001").GLGUID
+            settledKey = Claim(uow, merchant, 50D, 50D, day.AddHours(2), "NEW", "1002").GLGUID
+            uow.CommitChanges()
+        End Using
+
+        Dim all = vwHealthPointClaimsReconciliation.GetClaimsData("2037.08.20", "2037.08.21", merchant, False).Cast(Of DataViewRecord)().ToList()
+        Assert.Equal({1001, 1002}, all.Select(Function(r) CInt(r("TransactionID"))))
+        Assert.Equal({60D, 0D}, all.Select(Function(r) CDec(r("Balance"))))
+        Assert.Equal({True, False}, all.Select(Function(r) CBool(r("CreatePayment"))))
+        Assert.Equal({True, False}, all.Select(Function(r) CBool(r("CSCSettlement"))))
+        Dim unpaid = Assert.Single(vwHealthPointClaimsReconciliation.GetClaimsData("2037.08.20", "2037.08.21", merchant, True))
+        Assert.Equal(unpaidKey, unpaid("GLGUID"))
+
+        Dim payments = vwHealthPointPaymentsReconciliation.GetPaymentsData("2037.08.21", "2037.08.22", merchant).Cast(Of DataViewRecord)().ToList()
+        Assert.Equal({"1002", "1001"}, payments.Select(Function(r) CStr(r("TransactionID"))))
+        Assert.Equal({50D, 100D}, payments.Select(Function(r) CDec(r("TotalClaimAmount"))))
+
+        Using session As New Session()
+            Dim invoice = session.GetObjectByKey(Of GeneralLedger)(unpaidKey)
+            Assert.Equal({"first", "second"}, Assert.Single(invoice.HealthFundClaims).Messages)
+            Assert.Equal("Claim Status: Settled" & vbNewLine & "Settled via CSC consolidated settlement.", invoice.GetTyroClaimStatus())
+            Assert.Equal("Claim Status: Settled" & vbNewLine & "Claim is approved.", session.GetObjectByKey(Of GeneralLedger)(settledKey).GetTyroClaimStatus())
+        End Using
+    End Sub
+End Class
