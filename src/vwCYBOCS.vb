@@ -40,7 +40,11 @@ Public Class vwCYBOCS
   Public Shared Function GetByClientGUID(ClientGUID As Guid) As XPView
     Dim uow As New UnitOfWork
     Dim viewAllCons As New XPView(uow, GetType(Consultation))
-    viewAllCons.CriteriaString = String.Format("{0} = '{1}'", Contacts.Fields.ContactGUID.PropertyName, ClientGUID.ToString)
+    Dim appointments As New XPCollection(Of Appointments)(uow, CriteriaOperator.Parse("Client = ?", ClientGUID))
+    viewAllCons.CriteriaString = String.Join(" Or ", appointments.Select(Function(a) String.Format("{0} = '{1}'", Consultation.Fields.AppointmentGUID.PropertyName, a.AppointmentGUID)).DefaultIfEmpty("False"))
+    viewAllCons.Properties.Add(New ViewProperty("AppointmentGUID", SortDirection.None, "AppointmentGUID", False, True))
+    viewAllCons.Properties.Add(New ViewProperty("ClientGUID", SortDirection.None, New OperandValue(ClientGUID), False, True))
+    viewAllCons.Properties.Add(New ViewProperty("CNumeric67", SortDirection.None, "CNumeric67", False, True))
     Return viewAllCons
   End Function
 
