@@ -14,6 +14,7 @@ Public Class vwClientAddressExport
 
         Dim _result As New XPDataView
 
+        _result.Properties.Add(New DataViewProperty("AddressGUID"))
         _result.Properties.Add(New DataViewProperty("ClientGUID"))
         _result.Properties.Add(New DataViewProperty("FriendlyClientID"))
         _result.Properties.Add(New DataViewProperty("FirstName"))
@@ -30,6 +31,8 @@ Public Class vwClientAddressExport
         _result.Properties.Add(New DataViewProperty("StateRegion"))
         _result.Properties.Add(New DataViewProperty("AddressTypeGUID"))
         _result.Properties.Add(New DataViewProperty("PreferredName"))
+        _result.Properties.Add(New DataViewProperty("PostcodeGUID"))
+        _result.Properties.Add(New DataViewProperty("StateID"))
         _result.LoadData(_SelectedData)
 
         Return _result
