@@ -92,4 +92,30 @@ Public Class ReconciliationTests
             Assert.Equal("Claim Status: Settled" & vbNewLine & "Claim is approved.", session.GetObjectByKey(Of GeneralLedger)(settledKey).GetTyroClaimStatus())
         End Using
     End Sub
+
+    <Fact>
+    Public Sub TyroStatusReadsTheNewestClaimOrElseTheApprovedItems()
+        Dim withClaims, approvedItems, declinedItems As Guid
+        Using uow As New UnitOfWork()
+            Dim client As New Client(uow) With {.FirstName = "Tyro", .LastName = "Status"}
+            Dim invoice As New GeneralLedger(uow) With {.Client = client, .GLTransactionTypeID = 2}
+            Dim older As New HealthFundClaims(uow) With {.GeneralLedger = invoice, .TransactionDateTime = New Date(2037, 9, 1), .ClaimStatus = "Old",
+                                                         .ReconciliationClaimStatus = "PAY", .ResponseCodeDescription = "APPROVED"}
+            Dim newer As New HealthFundClaims(uow) With {.GeneralLedger = invoice, .TransactionDateTime = New Date(2037, 9, 2), .ClaimStatus = "Void",
+                                                         .ReconciliationClaimStatus = "CAN", .ResponseCodeDescription = "DECLINED"}
+            Dim approved As New GeneralLedger(uow) With {.Client = client, .GLTransactionTypeID = 2}
+            Dim item1 As New InvoicesItems(uow) With {.GeneralLedger = approved, .InvoiceItemResponseCode = "0000"}
+            Dim item2 As New InvoicesItems(uow) With {.GeneralLedger = approved, .InvoiceItemResponseCode = "0000"}
+            Dim declined As New GeneralLedger(uow) With {.Client = client, .GLTransactionTypeID = 2}
+            Dim item3 As New InvoicesItems(uow) With {.GeneralLedger = declined, .InvoiceItemResponseCode = "9999"}
+            uow.CommitChanges()
+            withClaims = invoice.GLGUID : approvedItems = approved.GLGUID : declinedItems = declined.GLGUID
+        End Using
+        Using session As New Session()
+            Assert.Equal("Claim Status: Void" & vbNewLine & "Claim has been cancelled." & vbNewLine & "DECLINED",
+                         session.GetObjectByKey(Of GeneralLedger)(withClaims).GetTyroClaimStatus())
+            Assert.Equal("Claim Request Item(s) are Approved", session.GetObjectByKey(Of GeneralLedger)(approvedItems).GetTyroClaimStatus())
+            Assert.Equal("", session.GetObjectByKey(Of GeneralLedger)(declinedItems).GetTyroClaimStatus())
+        End Using
+    End Sub
 End Class
