@@ -270,7 +270,7 @@ Public Class ClientMedications
             Return _medicationCurrent
         End Get
         Set(ByVal value As Boolean)
-            _medicationCurrent = value
+            SetPropertyValue("MedicationCurrent", _medicationCurrent, value)
         End Set
     End Property
 
@@ -281,7 +281,7 @@ Public Class ClientMedications
             Return _medicationPast
         End Get
         Set(ByVal value As Boolean)
-            _medicationPast = value
+            SetPropertyValue("MedicationPast", _medicationPast, value)
         End Set
     End Property
 
@@ -295,7 +295,7 @@ Public Class ClientMedications
             Return _medicationPastDate
         End Get
         Set(ByVal value As Date)
-            _medicationPastDate = value
+            SetPropertyValue("MedicationPastDate", _medicationPastDate, value)
         End Set
     End Property
 
