@@ -53,6 +53,8 @@ Public Class ClientRecordTests
             Dim membership As New ClientSegment(uow) With {.Client = client, .Segment = segment}
             Dim older As New Referral(uow) With {.Client = client, .ReferralDate = New Date(2020, 1, 1)}
             Dim newer As New Referral(uow) With {.Client = client, .ReferralDate = New Date(2022, 1, 1)}
+            Dim contact As New Contacts(uow) With {.Client = client}
+            Dim history As New ClientHistory(uow) With {.Client = client, .HText1 = "history"}
             uow.CommitChanges()
             key = client.ClientGUID
         End Using
@@ -67,6 +69,8 @@ Public Class ClientRecordTests
             Assert.Equal("1 High St" & vbNewLine & "Carlton VIC 3053", client.GetHomeAddress_SingleLine())
             Assert.Equal({New Date(2022, 1, 1), New Date(2020, 1, 1)}, client.Referrals.Select(Function(r) r.ReferralDate))
             Assert.Equal(key, Assert.Single(client.Segments).Client.ClientGUID)
+            Assert.Single(client.Contacts)
+            Assert.Equal("history", Assert.Single(client.ClientHistory).HText1)
             Assert.Equal({"Married", "Baker", "Dr", "Cash", "Other", "Pension"},
                          {client.MaritalStatus, client.Occupation, client.ClientTitle, client.PreferredPaymentType, client.Ethnicity, client.BenefitType})
             Assert.Equal("Fund One", client.GetHealthFundName())
