@@ -12,6 +12,9 @@ Public Class ArgusServiceAddress
 
        Public Sub New()
        End Sub
+       Public Sub New(ByVal session As Session)
+           MyBase.New(session)
+       End Sub
 
        ''' <summary>
        ''' Key(True) means XPO assigns the integer ID when the object is first saved. Do not set it

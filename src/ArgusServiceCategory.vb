@@ -13,6 +13,9 @@ Public Class ArgusServiceCategory
 
        Public Sub New()
        End Sub
+       Public Sub New(ByVal session As Session)
+           MyBase.New(session)
+       End Sub
 
        Dim _argusServiceID As Integer
        <DevExpress.Xpo.Key(True)> _

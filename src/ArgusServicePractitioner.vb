@@ -10,6 +10,9 @@ Public Class ArgusServicePractitioner
 
        Public Sub New()
        End Sub
+       Public Sub New(ByVal session As Session)
+           MyBase.New(session)
+       End Sub
 
        Private _argusServicePractitionerID As Integer
        <DevExpress.Xpo.Key(True)> _
