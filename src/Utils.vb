@@ -50,7 +50,7 @@ Public Class Utils
             With cmd
                 .CommandText = "SELECT DBOptionValue FROM DBOptions WHERE DBOption = 'MYOBDepositAccount'"
                 .Connection.Open()
-                acctInfo = CStr(.ExecuteScalar)
+                acctInfo = If(CStr(.ExecuteScalar), "")
             End With
         Catch ex As Exception
             'so there is no entry in the lookups table for this value
@@ -109,7 +109,7 @@ Public Class Utils
             With cmd
                 .CommandText = "SELECT DBOptionValue FROM DBOptions WHERE DBOption = 'XeroAPIKey'"
                 .Connection.Open()
-                acctInfo = CStr(.ExecuteScalar)
+                acctInfo = If(CStr(.ExecuteScalar), "")
             End With
         Catch ex As Exception
             'so there is no entry in the lookups table for this value
@@ -168,7 +168,7 @@ Public Class Utils
             With cmd
                 .CommandText = "SELECT DBOptionValue FROM DBOptions WHERE DBOption = 'XeroDepositAccount'"
                 .Connection.Open()
-                acctInfo = CStr(.ExecuteScalar)
+                acctInfo = If(CStr(.ExecuteScalar), "")
             End With
         Catch ex As Exception
             'so there is no entry in the lookups table for this value
@@ -228,7 +228,7 @@ Public Class Utils
             With cmd
                 .CommandText = "SELECT DBOptionValue FROM DBOptions WHERE DBOption = 'Country'"
                 .Connection.Open()
-                country = CStr(.ExecuteScalar)
+                country = If(CStr(.ExecuteScalar), "")
             End With
         Catch ex As Exception
             'so there is no entry in the lookups table for this value
@@ -357,6 +357,8 @@ Public Class Utils
                 End Select
             End With
         Catch ex As Exception
+            cmd.CommandText = "INSERT INTO DBOptions( DBOption, DBOptionValue) VALUES  ( 'InvoiceNumberingPerLocation', 'False')"
+            cmd.ExecuteNonQuery()
             setValue = False
         Finally
             cmd.Connection.Close()
@@ -419,7 +421,7 @@ Public Class Utils
             With cmd
                 .CommandText = "SELECT DBOptionValue FROM DBOptions WHERE DBOption = 'ClaimingComAccessMethod'"
                 .Connection.Open()
-                accessMethod = CStr(.ExecuteScalar)
+                accessMethod = If(CStr(.ExecuteScalar), False.ToString)
             End With
         Catch ex As Exception
             ' no entry in the DBOptions table for this value
