@@ -38,12 +38,16 @@ Public Class ClaimTests
     End Sub
 
     <Fact>
-    Public Sub AnAuthGroupStartsActiveAndListsItsProviders()
+    Public Sub AnAuthGroupStartsActiveAndListsItsProvidersBesideTheItemTables()
         Const key = 7101
+        Dim importKey As Guid
         Using uow As New UnitOfWork()
             Dim group As New MedicareAuthGroup(uow) With {.AuthGroupId = key, .AuthGroupName = "Clinic group"}
             Dim provider As New ProviderDetails(uow) With {.MedicareAuthGroup = group, .ProviderNumber = "2447781K  "}
+            Dim dvaItem As New DVAAlliedHealthItems(uow) With {.ItemNum = "PS01", .Fee = 150.5, .ItemDescription = "Psychology consult"}
+            Dim import As New MBSImportHistory(uow) With {.FileDate = "20260701", .ImportType = "MBS"}
             uow.CommitChanges()
+            importKey = import.MBSGUID
         End Using
         Using session As New Session()
             Dim group = session.GetObjectByKey(Of MedicareAuthGroup)(key)
@@ -51,6 +55,8 @@ Public Class ClaimTests
             Dim provider = Assert.Single(group.Providers)
             Assert.Equal("2447781K", provider.ProviderNumber)
             Assert.True(provider.Active)
+            Assert.Equal(150.5, session.GetObjectByKey(Of DVAAlliedHealthItems)("PS01").Fee)
+            Assert.Equal("20260701", session.GetObjectByKey(Of MBSImportHistory)(importKey).FileDate)
         End Using
     End Sub
 End Class

@@ -20,9 +20,10 @@ Public Class TemplateTests
     End Sub
 
     <Fact>
-    Public Sub ANewTaskStartsOpenAndDatedTodayAndCountsForItsClient()
-        Dim clientKey As Guid
+    Public Sub ANewTaskStartsOpenAndDatedTodayAndCountsForItsClientBesideANote()
+        Dim clientKey, noteKey As Guid
         Using uow As New UnitOfWork()
+            Dim note As New Notes(uow) With {.UserID = 7, .SendToUserID = 8, .NoteText = "Please call Tess"}
             Dim client As New Client(uow) With {.FirstName = "Tess", .LastName = "Tasked"}
             Dim template As New TaskTemplate(uow) With {.Name = "Recall", .DefaultDelay = 14}
             Dim open As New Task(uow) With {.Client = client, .TaskTemplate = template, .Message = "Call back"}
@@ -31,8 +32,11 @@ Public Class TemplateTests
             Assert.Equal(Date.Today, open.DateCreated)
             uow.CommitChanges()
             clientKey = client.ClientGUID
+            noteKey = note.NoteGUID
         End Using
         Using session As New Session()
+            Dim note = session.GetObjectByKey(Of Notes)(noteKey)
+            Assert.Equal({"Please call Tess", "8", "False"}, {note.NoteText, note.SendToUserID.ToString(), note.UserAcknowledged.ToString()})
             Dim client = session.GetObjectByKey(Of Client)(clientKey)
             Assert.Equal(1, client.IncompleteTaskCount())
             Dim open = client.Task.Single(Function(t) Not t.Completed)
