@@ -111,6 +111,16 @@ Public Class ClientAccess
         End Set
     End Property
 
+    ''' <summary>
+    ''' The database column CanAccess (Demographics > 0), computed there and not stored from here.
+    ''' </summary>
+    <NonPersistent()>
+    Public ReadOnly Property CanAccess As Boolean
+        Get
+            Return Demographics > 0
+        End Get
+    End Property
+
     Protected Sub New()
         MyBase.New()
     End Sub

@@ -14,7 +14,7 @@ Public Class vwClientList
     If Not UserID = -1 Then
       '###CLIENT GROUPS###
       '###KEEP THIS UPDATED WITH OTHER CLIENT GROUP INSTANCES###
-      strClientCriteriaGrouped += String.Format(" AND (ClientAccess[User = {0}], ClientAccess[Demographics > 0]) ", UserID)
+      strClientCriteriaGrouped += String.Format(" AND ClientAccess[User = {0} AND Demographics > 0] ", UserID)
     End If
     If IncludeInactiveClients = False Then strClientCriteriaGrouped += " AND [Deceased] = 0"
     strClientCriteriaGrouped += ")"
