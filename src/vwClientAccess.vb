@@ -38,7 +38,7 @@ Public Class vwClientAccess
         whereString = WhereClause
         orderBy = OrderByClause
 
-        Dim sql As String = strPermittedSQL
+        Dim sql As String = String.Format(strPermittedSQL, whereString)
 
         Return uow.ExecuteQuery(sql)
 
