@@ -62,7 +62,7 @@ Public Class AppointmentTests
             invoiceKey = invoice.GLGUID
         End Using
 
-        Assert.True(vwAppointmentInvoiced.GetIsInvoiced(appointmentKey.ToString()))
+        Assert.True(vwAppointmentInvoiced.GetIsInvoiced(appointmentKey.ToString().ToUpperInvariant()))
         Assert.Equal(invoiceKey, vwAppointmentInvoiced.GetGLGUID(appointmentKey))
         Assert.False(vwAppointmentInvoiced.GetIsLinkedToQuote(appointmentKey.ToString()))
     End Sub
@@ -80,6 +80,7 @@ Public Class AppointmentTests
         End Using
 
         Assert.True(vwAppointmentInvoiced.GetIsLinkedToQuote(appointmentKey.ToString()))
+        Assert.False(vwAppointmentInvoiced.GetIsInvoiced(appointmentKey.ToString()))
     End Sub
 
     <Fact>

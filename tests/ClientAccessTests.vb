@@ -64,9 +64,12 @@ Public Class ClientAccessTests
         Assert.Equal(1, helper.LoadMissingClientAccessRecords().Single(Function(r) r.UserID = user.UserID).Quantity)
         Assert.Equal(0, helper.LoadMissingClientAccessRecordsForUser(user).Quantity)
         Using session As New Session()
-            Dim clients = RowsOf(session, user).Select(Function(r) r.Client.ClientGUID).ToList()
+            Dim rows = RowsOf(session, user)
+            Dim clients = rows.Select(Function(r) r.Client.ClientGUID).ToList()
             Assert.Single(clients, client)
             Assert.DoesNotContain(meeting, clients)
+            ' The rows come from the raw INSERT ... (SELECT NEWID() ...): each has a key of its own.
+            Assert.Equal(rows.Count(), rows.Select(Function(r) r.ClientAccessGUID).Distinct().Count())
         End Using
     End Sub
 

@@ -4,24 +4,6 @@ Public Class ClientRecordTests
     End Sub
 
     <Fact>
-    Public Sub ClientWithAddressRoundTripsThroughTheDatabase()
-        Dim key As Guid
-        Using uow As New UnitOfWork()
-            Dim client As New Client(uow) With {.FirstName = "Round", .LastName = "Trip", .DateOfBirth = New Date(1980, 2, 3)}
-            Dim address As New Address(uow) With {.Client = client, .AddressLine1 = "5 Long Road"}
-            uow.CommitChanges()
-            key = client.ClientGUID
-        End Using
-        Using session As New Session()
-            Dim client = session.GetObjectByKey(Of Client)(key)
-            Assert.Equal("Round", client.FirstName)
-            Assert.Equal(New Date(1980, 2, 3), client.DateOfBirth)
-            Assert.Equal("5 Long Road", Assert.Single(client.Addresses).AddressLine1)
-            Assert.Same(client, session.GetObjectByKey(Of Client)(key))
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub ClientWithItsChildrenReadsBackThroughItsHelpers()
         Dim key As Guid
         Using uow As New UnitOfWork()
@@ -60,6 +42,7 @@ Public Class ClientRecordTests
         End Using
         Using session As New Session()
             Dim client = session.GetObjectByKey(Of Client)(key)
+            Assert.Same(client, session.GetObjectByKey(Of Client)(key))
             Assert.Equal({"main@example.com", "other@example.com"}, client.Emails.Select(Function(e) e.EmailAddress))
             Assert.Equal({"0400111222", "0390001111"}, client.Phones.Select(Function(p) p.PhoneNo))
             Assert.Equal("Mobile 0400111222* Work 0390001111 ", client(False))

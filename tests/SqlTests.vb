@@ -40,59 +40,6 @@ Public Class SqlTests
         End Using
     End Sub
 
-    ' EXEC name 'literal' of a procedure stored by Database.sql's CREATE PROCEDURE; the GUID compares without case.
-    <Fact>
-    Public Sub AppointmentIsInvoicedOnceAnInvoiceLineReferencesIt()
-        Dim appointmentKey As String
-        Using uow As New UnitOfWork()
-            Dim client = NewClient(uow, "Invoiced")
-            Dim appointment As New Appointments(uow) With {.Client = client, .AppointmentStartTime = New Date(2040, 5, 6, 9, 0, 0)}
-            Dim quote As New GeneralLedger(uow) With {.Client = client, .GLTransactionTypeID = 5}
-            Dim quoteLine As New InvoicesItems(uow) With {.GeneralLedger = quote, .Appointment = appointment}
-            uow.CommitChanges()
-            appointmentKey = appointment.AppointmentGUID.ToString()
-        End Using
-        Assert.False(vwAppointmentInvoiced.GetIsInvoiced(appointmentKey))
-
-        Using uow As New UnitOfWork()
-            Dim appointment = uow.GetObjectByKey(Of Appointments)(New Guid(appointmentKey))
-            Dim invoice As New GeneralLedger(uow) With {.Client = appointment.Client, .GLTransactionTypeID = 2}
-            Dim line As New InvoicesItems(uow) With {.GeneralLedger = invoice, .Appointment = appointment}
-            uow.CommitChanges()
-        End Using
-        Assert.True(vwAppointmentInvoiced.GetIsInvoiced(appointmentKey))
-        Assert.True(vwAppointmentInvoiced.GetIsInvoiced(appointmentKey.ToUpperInvariant()))
-    End Sub
-
-    ' [dbo]., INSERT ... (SELECT ...) and NEWID(): one row per missing client of entry type 1, each with its own key.
-    <Fact>
-    Public Sub MissingClientAccessRowsAreInsertedWithNewKeys()
-        Dim user = TestDatabase.NewUser(2, "Sql", "Access")
-        Dim first, second, meeting, keyOfFirst As Guid
-        Using uow As New UnitOfWork()
-            first = NewClient(uow, "AccessOne").ClientGUID
-            second = NewClient(uow, "AccessTwo").ClientGUID
-            meeting = NewClient(uow, "AccessMeeting", 2).ClientGUID
-            uow.CommitChanges()
-        End Using
-
-        Dim result = New ClientAccessHelper().LoadMissingClientAccessRecordsForUser(user)
-        Assert.True(result.Quantity >= 2)
-        Assert.Equal(0, New ClientAccessHelper().LoadMissingClientAccessRecordsForUser(user).Quantity)
-
-        Using uow As New UnitOfWork()
-            Dim rows = New XPCollection(Of ClientAccess)(uow, CriteriaOperator.Parse("User.UserID = ?", user.UserID)).ToList()
-            Dim a = Assert.Single(rows, Function(r) r.Client.ClientGUID = first)
-            Dim b = Assert.Single(rows, Function(r) r.Client.ClientGUID = second)
-            Assert.DoesNotContain(rows, Function(r) r.Client.ClientGUID = meeting)
-            Assert.NotEqual(a.ClientAccessGUID, b.ClientAccessGUID)
-            keyOfFirst = a.ClientAccessGUID
-        End Using
-        Using session As New Session()
-            Assert.Equal(first, session.GetObjectByKey(Of ClientAccess)(keyOfFirst).Client.ClientGUID)
-        End Using
-    End Sub
-
     ' + beside a string literal is concatenation, not addition.
     <Fact>
     Public Sub ClientAppointmentsNameThePractitioner()
