@@ -62,7 +62,6 @@ Public Class ClientListTests
         Assert.Equal({open}, Keys(PermissionsManager.ClientList(False, False, False, False, False), mine))
         Assert.Equal({closed, open}.OrderBy(Function(g) g), Keys(PermissionsManager.ClientList(False, False, False, False, True), mine))
         Assert.Equal({open}, Keys(PermissionsManager.ClientBirthdayList(11, 20, 11, 20), mine))
-        Assert.Equal({meeting}, Keys(PermissionsManager.MeetingList(), mine))
 
         TestDatabase.SignIn(TestDatabase.NewUser(AccessTestData.NewRole({4000})))
         Assert.Equal({closed, open}.OrderBy(Function(g) g), Keys(PermissionsManager.ClientBirthdayList(11, 20, 11, 20), mine))

@@ -134,6 +134,10 @@ Namespace DevExpress.Xpo
             _identity(IdentityKey(obj.ClassInfo, XpoValues.KeyOf(obj))) = obj
         End Sub
 
+        Friend Function AllLoaded() As List(Of PersistentBase)
+            Return _identity.Values.ToList()
+        End Function
+
         Public Function GetKeyValue(theObject As Object) As Object
             Return XpoValues.KeyOf(DirectCast(theObject, PersistentBase))
         End Function
@@ -356,12 +360,6 @@ Namespace DevExpress.Xpo
             Loop
         End Sub
 
-    End Class
-
-    Partial Public Class Session
-        Friend Function AllLoaded() As List(Of PersistentBase)
-            Return _identity.Values.ToList()
-        End Function
     End Class
 
     Public Class ObjectChangeEventArgs
