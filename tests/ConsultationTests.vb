@@ -59,12 +59,12 @@ Public Class ConsultationTests
             clientKey = client.ClientGUID
         End Using
 
-        Dim dass = vwDASSChartData.GetData(clientKey).Cast(Of DataViewRecord)().ToList()
+        Dim dass = vwDASSChartData.GetData(clientKey).Cast(Of ViewRecord)().ToList()
         Assert.Equal({New Date(2036, 6, 1), New Date(2036, 6, 20)}, dass.Select(Function(r) CDate(r("AppointmentDate"))))
         Assert.Equal({0D, 20D}, dass.Select(Function(r) CDec(r("CNumeric61"))))
         Assert.Equal({9D, 0D}, dass.Select(Function(r) CDec(r("CNumeric63"))))
-        Assert.Equal({4D, 0D}, vwDASS21ChartData.GetData(clientKey).Cast(Of DataViewRecord)().Select(Function(r) CDec(r("CNumeric66"))))
-        Assert.Equal({14D, 11D}, vwHonosChartData.GetData(clientKey).Cast(Of DataViewRecord)().Select(Function(r) CDec(r("CNumeric20"))))
+        Assert.Equal({4D, 0D}, vwDASS21ChartData.GetData(clientKey).Cast(Of ViewRecord)().Select(Function(r) CDec(r("CNumeric66"))))
+        Assert.Equal({14D, 11D}, vwHonosChartData.GetData(clientKey).Cast(Of ViewRecord)().Select(Function(r) CDec(r("CNumeric20"))))
 
         Dim cybocs = vwCYBOCS.GetByClientGUID(clientKey).Cast(Of ViewRecord)().ToList()
         Assert.Equal({0D, 15D, 22D}, cybocs.Select(Function(r) If(r("CNumeric67") Is Nothing, 0D, CDec(r("CNumeric67")))).OrderBy(Function(x) x))

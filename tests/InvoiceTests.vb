@@ -181,7 +181,7 @@ Public Class InvoiceTests
             paymentKey = payment.GLGUID
         End Using
 
-        Dim row = Assert.Single(vwPaymentPrint_PayOnly.GetData("WHERE TM1.[GLGUID] = '" & paymentKey.ToString() & "'").Cast(Of DataViewRecord)())
+        Dim row = Assert.Single(vwPaymentPrint_PayOnly.GetData("WHERE TM1.[GLGUID] = '" & paymentKey.ToString() & "'").Cast(Of ViewRecord)())
         Assert.Equal(42.5D, CDec(row("GLAmount")))
         Assert.Equal("Printer", row("LastName"))
         Assert.Equal("Paying", row("FirstName"))

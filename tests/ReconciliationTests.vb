@@ -36,12 +36,12 @@ Public Class ReconciliationTests
         End Using
 
         Dim a = vwEFTPOSReconciliation.GetData("2037.07.13", "2037.07.14", merchantA)
-        Assert.Equal({10D, 5.5D}, a.Cast(Of DataViewRecord)().Select(Function(r) CDec(r("GLAmount"))).OrderByDescending(Function(x) x))
-        Assert.All(a.Cast(Of DataViewRecord)(), Sub(r) Assert.Equal({merchantA, "VISA", Eftpos.ToString()},
+        Assert.Equal({10D, 5.5D}, a.Cast(Of ViewRecord)().Select(Function(r) CDec(r("GLAmount"))).OrderByDescending(Function(x) x))
+        Assert.All(a.Cast(Of ViewRecord)(), Sub(r) Assert.Equal({merchantA, "VISA", Eftpos.ToString()},
                                                                     {CStr(r("MerchantID")), CStr(r("CardType")), r("GLPaymentTypeGUID").ToString()}))
         Assert.Equal(20D, CDec(Assert.Single(vwEFTPOSReconciliation.GetData("2037.07.13", "2037.07.14", merchantB))("Amount")))
 
-        Dim sums = vwDailyTransactionSummary.GetData("2037.07.13", "2037.07.14").Cast(Of DataViewRecord)().ToList()
+        Dim sums = vwDailyTransactionSummary.GetData("2037.07.13", "2037.07.14").Cast(Of ViewRecord)().ToList()
         Assert.Equal(15.5D, CDec(Assert.Single(sums, Function(r) CStr(r("MerchantID")) = merchantA)("Amount")))
         Assert.Equal(20D, CDec(Assert.Single(sums, Function(r) CStr(r("MerchantID")) = merchantB)("Amount")))
         Assert.Equal(3D, CDec(Assert.Single(sums, Function(r) CStr(r("PaymentType")) = cashName)("Amount")))
@@ -73,7 +73,7 @@ Public Class ReconciliationTests
             uow.CommitChanges()
         End Using
 
-        Dim all = vwHealthPointClaimsReconciliation.GetClaimsData("2037.08.20", "2037.08.21", merchant, False).Cast(Of DataViewRecord)().ToList()
+        Dim all = vwHealthPointClaimsReconciliation.GetClaimsData("2037.08.20", "2037.08.21", merchant, False).Cast(Of ViewRecord)().ToList()
         Assert.Equal({1001, 1002}, all.Select(Function(r) CInt(r("TransactionID"))))
         Assert.Equal({60D, 0D}, all.Select(Function(r) CDec(r("Balance"))))
         Assert.Equal({True, False}, all.Select(Function(r) CBool(r("CreatePayment"))))
@@ -81,7 +81,7 @@ Public Class ReconciliationTests
         Dim unpaid = Assert.Single(vwHealthPointClaimsReconciliation.GetClaimsData("2037.08.20", "2037.08.21", merchant, True))
         Assert.Equal(unpaidKey, unpaid("GLGUID"))
 
-        Dim payments = vwHealthPointPaymentsReconciliation.GetPaymentsData("2037.08.21", "2037.08.22", merchant).Cast(Of DataViewRecord)().ToList()
+        Dim payments = vwHealthPointPaymentsReconciliation.GetPaymentsData("2037.08.21", "2037.08.22", merchant).Cast(Of ViewRecord)().ToList()
         Assert.Equal({"1002", "1001"}, payments.Select(Function(r) CStr(r("TransactionID"))))
         Assert.Equal({50D, 100D}, payments.Select(Function(r) CDec(r("TotalClaimAmount"))))
 

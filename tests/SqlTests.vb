@@ -75,7 +75,7 @@ Public Class SqlTests
         End Using
 
         Dim view = vwDailyTransactionSummary.GetData("2041.03.04", "2041.03.05")
-        Dim row = Assert.Single(view.Cast(Of DataViewRecord)(), Function(r) merchant.Equals(r("MerchantID")))
+        Dim row = Assert.Single(view.Cast(Of ViewRecord)(), Function(r) merchant.Equals(r("MerchantID")))
         Assert.Equal(12.75D, row("Amount"))
     End Sub
 

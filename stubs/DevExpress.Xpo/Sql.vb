@@ -126,12 +126,6 @@ Namespace DevExpress.Xpo
                 Return _items(index)
             End Get
         End Property
-        Friend Function IndexOf(name As String) As Integer
-            For i = 0 To _items.Count - 1
-                If String.Equals(_items(i).Name, name, StringComparison.OrdinalIgnoreCase) Then Return i
-            Next
-            Return -1
-        End Function
         Public Function GetEnumerator() As IEnumerator(Of DataViewProperty) Implements IEnumerable(Of DataViewProperty).GetEnumerator
             Return _items.GetEnumerator()
         End Function
@@ -140,33 +134,11 @@ Namespace DevExpress.Xpo
         End Function
     End Class
 
-    ''' <summary>A row of an XPDataView, readable by property name or by index.</summary>
-    Public Class DataViewRecord
-        Private ReadOnly _view As XPDataView
-        Private ReadOnly _values As Object()
-        Friend Sub New(view As XPDataView, values As Object())
-            _view = view
-            _values = values
-        End Sub
-        Default Public ReadOnly Property Item(index As Integer) As Object
-            Get
-                Return _values(index)
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(name As String) As Object
-            Get
-                Dim i = _view.Properties.IndexOf(name)
-                If i < 0 Then Throw New ArgumentException("The view has no property '" & name & "'.", "name")
-                Return _values(i)
-            End Get
-        End Property
-    End Class
-
     ''' <summary>Rows of a SelectedData, columns mapped to Properties by position.</summary>
     Public Class XPDataView
-        Implements IEnumerable(Of DataViewRecord)
+        Implements IEnumerable(Of ViewRecord)
         Private ReadOnly _properties As New DataViewPropertiesCollection
-        Private ReadOnly _rows As New List(Of DataViewRecord)
+        Private ReadOnly _rows As New List(Of ViewRecord)
 
         Public Sub New()
         End Sub
@@ -183,7 +155,7 @@ Namespace DevExpress.Xpo
             End Get
         End Property
 
-        Default Public ReadOnly Property Item(index As Integer) As DataViewRecord
+        Default Public ReadOnly Property Item(index As Integer) As ViewRecord
             Get
                 Return _rows(index)
             End Get
@@ -196,17 +168,18 @@ Namespace DevExpress.Xpo
                 Throw New InvalidOperationException(String.Format("The data has {0} columns but the view has {1} properties.",
                                                                   data.ColumnNames.Count, _properties.Count))
             End If
+            Dim names = _properties.Select(Function(p) p.Name).ToList()
             For Each row In data.Rows
                 Dim values(_properties.Count - 1) As Object
                 For i = 0 To values.Length - 1
                     Dim t = _properties(i).ValueType
                     values(i) = If(t Is Nothing, row(i), XpoValues.FromDb(row(i), t))
                 Next
-                _rows.Add(New DataViewRecord(Me, values))
+                _rows.Add(New ViewRecord(names, values))
             Next
         End Sub
 
-        Public Function GetEnumerator() As IEnumerator(Of DataViewRecord) Implements IEnumerable(Of DataViewRecord).GetEnumerator
+        Public Function GetEnumerator() As IEnumerator(Of ViewRecord) Implements IEnumerable(Of ViewRecord).GetEnumerator
             Return _rows.GetEnumerator()
         End Function
         Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
