@@ -55,13 +55,16 @@ Public Class vwClientList
     Dim strClientCriteriaGrouped = ""
     strClientCriteriaGrouped += "[ClientEntryTypeID] = 1 AND [Deceased] = 0 "
 
-    If Not UserID = -1 Then strClientCriteriaGrouped += String.Format(" AND ((ClientAccess[User = {0}] AND ClientAccess[CanAccess = 1])  OR ClientAccess.Count = 0)", UserID)
+    If Not UserID = -1 Then strClientCriteriaGrouped += String.Format(" AND (ClientAccess[User = {0} AND CanAccess = 1] OR ClientAccess.Count = 0)", UserID)
 
     If startMonth = endMonth Then
       strClientCriteriaGrouped += String.Format(" AND GetMonth([DateOfBirth]) = {0} AND GetMonth([DateOfBirth]) = {1} AND GetDay([DateOfBirth]) >= {2} AND GetDay([DateOfBirth]) <= {3}", startMonth, endMonth, startDay, endDay)
     End If
     If startMonth < endMonth Then
-      strClientCriteriaGrouped += String.Format(" AND (GetMonth([DateOfBirth]) >= {0} AND GetMonth([DateOfBirth]) <= {1}) AND (GetDay([DateOfBirth]) >= {2} AND GetDay([DateOfBirth]) <= {3})", startMonth, endMonth, startDay, endDay)
+      strClientCriteriaGrouped += String.Format(" AND ((GetMonth([DateOfBirth]) = {0} AND GetDay([DateOfBirth]) >= {2}) OR (GetMonth([DateOfBirth]) > {0} AND GetMonth([DateOfBirth]) < {1}) OR (GetMonth([DateOfBirth]) = {1} AND GetDay([DateOfBirth]) <= {3}))", startMonth, endMonth, startDay, endDay)
+    End If
+    If startMonth > endMonth Then
+      strClientCriteriaGrouped += String.Format(" AND ((GetMonth([DateOfBirth]) = {0} AND GetDay([DateOfBirth]) >= {2}) OR GetMonth([DateOfBirth]) > {0} OR GetMonth([DateOfBirth]) < {1} OR (GetMonth([DateOfBirth]) = {1} AND GetDay([DateOfBirth]) <= {3}))", startMonth, endMonth, startDay, endDay)
     End If
 
     Dim listXPView = New XPView(session, GetType(Client))

@@ -31,6 +31,20 @@ Public Class ClientListTests
     End Sub
 
     <Fact>
+    Public Sub TheBirthdayListNeedsTheUsersOwnOpenRowAndTakesWindowsOverMonthsAndTheNewYear()
+        Dim barred = TestDatabase.NewUser(2, "List", "Barred")
+        Dim other = TestDatabase.NewUser(2, "List", "Other")
+        Dim othersOnly = AccessTestData.NewClient(1, New Date(1980, 7, 10), False, (barred, 0), (other, 1))
+        Assert.Empty(Keys(vwClientList.GetClientBirthdayList(7, 1, 7, 31, barred.UserID), {othersOnly}))
+        Assert.Equal({othersOnly}, Keys(vwClientList.GetClientBirthdayList(7, 1, 7, 31, other.UserID), {othersOnly}))
+
+        Dim mine = {(3, 10), (3, 25), (5, 1), (7, 3), (7, 10), (12, 10), (12, 25), (1, 5), (1, 15)}.Select(
+            Function(d) AccessTestData.NewClient(1, New Date(1980, d.Item1, d.Item2), False)).ToArray()
+        Assert.Equal({mine(1), mine(2), mine(3)}.OrderBy(Function(g) g), Keys(vwClientList.GetClientBirthdayList(3, 20, 7, 5), mine))
+        Assert.Equal({mine(6), mine(7)}.OrderBy(Function(g) g), Keys(vwClientList.GetClientBirthdayList(12, 20, 1, 10), mine))
+    End Sub
+
+    <Fact>
     Public Sub OnlyTheUsersOwnRowOpensAClientAndEveryoneOrInactiveAreListedWhenAskedFor()
         Dim seer = TestDatabase.NewUser(2, "List", "Seer")
         Dim other = TestDatabase.NewUser(2, "List", "Other")
