@@ -49,6 +49,21 @@ Public Class IntegrationRecordTests
     End Sub
 
     <Fact>
+    Public Sub AnExpenseWhoseGSTAloneIsCorrectedIsSaved()
+        Dim key As Guid
+        Using uow As New UnitOfWork()
+            Dim expense As New Expenses(uow) With {.ExpenseDate = New Date(2026, 9, 1), .TotalAmount = 1100D, .GSTAmount = 100D}
+            uow.CommitChanges()
+            key = expense.ExpenseGUID
+        End Using
+        Using uow As New UnitOfWork()
+            uow.GetObjectByKey(Of Expenses)(key).GSTAmount = 90D
+            uow.CommitChanges()
+        End Using
+        Assert.Equal(90D, New Session().GetObjectByKey(Of Expenses)(key).GSTAmount)
+    End Sub
+
+    <Fact>
     Public Sub HealthIdentifiersLogsAndSyncRowsAreSavedAndReadBack()
         Dim clientKey As Guid
         Dim logKey As Guid
