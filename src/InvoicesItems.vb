@@ -329,8 +329,8 @@ Public Class InvoicesItems : Inherits MPBaseObject
         Public Const InvoiceItemGSTTotalFieldName As String = "InvoiceItemGSTTotal"
         Public Const ItemNettPriceFieldName As String = "ItemNettPrice"
         Public Const ItemSellPriceLessDiscountFieldName As String = "ItemSellPriceLessDiscount"
-        Public Const InvoiceItemRebateTotalFieldName As String = "InvoiceItemRebateTotal"
-        Public Const InvoiceItemLoyaltyTotalFieldName As String = "InvoiceItemLoyaltyTotal"
+        Public Const InvoiceItemRebateTotalFieldName As String = "InvoiceItemRebateAmount"
+        Public Const InvoiceItemLoyaltyTotalFieldName As String = "InvoiceItemLoyaltyAmount"
         Public Const InvoiceItemGapTotalFieldName As String = "InvoiceItemGapTotal"
         Public Sub New()
             MyBase.New()

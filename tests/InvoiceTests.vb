@@ -53,6 +53,23 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
+    Public Sub LinesAreFoundByTheirRebateAndLoyaltyInCriteria()
+        Dim key As Guid
+        Using uow As New UnitOfWork()
+            Dim invoice = Entry(uow, New Client(uow) With {.FirstName = "Reba", .LastName = "Loyal"}, 2)
+            Line(invoice, 80D, 1D).InvoiceItemRebateAmount = 30D
+            Line(invoice, 80D, 1D).InvoiceItemLoyaltyAmount = 5D
+            uow.CommitChanges()
+            key = invoice.GLGUID
+        End Using
+        Using session As New Session()
+            For Each f In {InvoicesItems.Fields.InvoiceItemRebateTotal = 30D, InvoicesItems.Fields.InvoiceItemLoyaltyTotal = 5D}
+                Assert.Single(New XPCollection(Of InvoicesItems)(session, f).Where(Function(i) i.GeneralLedger.GLGUID = key))
+            Next
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub OnlyInvoicesOweAndRefundsAreCountedApartFromPayments()
         Using uow As New UnitOfWork()
             Dim client As New Client(uow) With {.FirstName = "Refund", .LastName = "Owed"}
