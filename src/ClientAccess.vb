@@ -112,9 +112,9 @@ Public Class ClientAccess
     End Property
 
     ''' <summary>
-    ''' The database column CanAccess (Demographics > 0), computed there and not stored from here.
+    ''' Demographics > 0. PersistentAlias lets criteria use it (ClientAccess[CanAccess = 1]); raw SQL reads the database's computed column CanAccess.
     ''' </summary>
-    <NonPersistent()>
+    <PersistentAlias("[Demographics] > 0")>
     Public ReadOnly Property CanAccess As Boolean
         Get
             Return Demographics > 0
