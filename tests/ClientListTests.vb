@@ -95,4 +95,17 @@ Public Class ClientListTests
         Assert.Equal({plain}, Keys(vwClientListWithNoSegments.GetList(), mine))
         Assert.Equal({plain, casual}.OrderBy(Function(g) g), Keys(vwClientListWithNoSegments.GetList(True), mine))
     End Sub
+
+    <Fact>
+    Public Sub MeetingListHoldsMeetingEntriesInNameOrder()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 8)
+        Using uow As New UnitOfWork()
+            Dim zed As New Client(uow) With {.FirstName = "Zed" & tag, .LastName = "Meeting", .ClientEntryTypeID = 2}
+            Dim abe As New Client(uow) With {.FirstName = "Abe" & tag, .LastName = "Meeting", .ClientEntryTypeID = 2}
+            Dim cal As New Client(uow) With {.FirstName = "Cal" & tag, .LastName = "Person", .ClientEntryTypeID = 1}
+            uow.CommitChanges()
+        End Using
+        Dim names = vwClientList.GetMeetingList().Cast(Of ViewRecord)().Select(Function(r) CStr(r("ClientFirstLastName"))).Where(Function(n) n.Contains(tag))
+        Assert.Equal({"Abe" & tag & " Meeting", "Zed" & tag & " Meeting"}, names)
+    End Sub
 End Class
