@@ -1,15 +1,20 @@
 -- Database objects that vellaLix.Data expects beside the tables of its persistent classes:
--- two columns that no class maps and the five stored procedures the code calls.
+-- two columns that no class maps, the option rows the settings expect and the five stored procedures the code calls.
 -- Run once after the tables exist. Written in T-SQL; the XPO stand-in runs it on SQLite.
 
--- Read by vwClientAccess and the criteria ClientAccess[CanAccess = 1]: a user may open a client
--- whose demographics access level is above 0.
-ALTER TABLE ClientAccess ADD [CanAccess] AS ([Demographics] > 0)
+-- Read by vwClientAccess (ClientAccess.CanAccess is the same rule in criteria): a user may open a
+-- client whose demographics access level is above 0.
+ALTER TABLE ClientAccess ADD [CanAccess] AS (CASE WHEN [Demographics] > 0 THEN 1 ELSE 0 END)
 GO
 
 -- Read by vwClientAppointments. Nothing in the library writes it; the invoice of an appointment
 -- is found on the fly by sp_AppointmentGLGUID.
-ALTER TABLE Appointments ADD [AppointmentGLGUID] uniqueidentifier COLLATE NOCASE NULL
+ALTER TABLE Appointments ADD [AppointmentGLGUID] uniqueidentifier NULL
+GO
+
+-- The options whose Utils setters only update an existing row, with their defaults.
+INSERT INTO DBOptions (DBOption, DBOptionValue)
+VALUES ('AllowInvoicePriceEditing', 'False'), ('ConfirmInvoicePrintedOK', 'False'), ('InvoiceNumberingPerLocation', 'False')
 GO
 
 -- vwClientList.GetUserVisibleClientList: the same list as vwClientList.GetClientList.

@@ -357,8 +357,6 @@ Public Class Utils
                 End Select
             End With
         Catch ex As Exception
-            cmd.CommandText = "INSERT INTO DBOptions( DBOption, DBOptionValue) VALUES  ( 'InvoiceNumberingPerLocation', 'False')"
-            cmd.ExecuteNonQuery()
             setValue = False
         Finally
             cmd.Connection.Close()

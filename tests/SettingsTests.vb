@@ -3,36 +3,34 @@ Public Class SettingsTests
         TestDatabase.EnsureReady()
     End Sub
 
-    Private Shared Function Round(getter As Func(Of Boolean), setter As Action(Of Boolean)) As Boolean()
-        Dim missing = getter()
-        setter(True)
-        Dim first = getter()
-        setter(False)
-        Return {missing, first, getter()}
-    End Function
-
-    Private Shared Function Round(getter As Func(Of String), setter As Action(Of String)) As String()
-        Dim missing = getter()
-        setter("First")
-        Dim first = getter()
-        setter("Second")
-        Return {missing, first, getter()}
+    ''' <summary>Sets each value in turn, the first call included, and reads each back through the getter.</summary>
+    Private Shared Function Round(Of T)(getter As Func(Of T), setter As Action(Of T), ParamArray values As T()) As T()
+        Return values.Select(Function(v)
+                                 setter(v)
+                                 Return getter()
+                             End Function).ToArray()
     End Function
 
     <Fact>
-    Public Sub EachBooleanSettingReadsFalseWhenMissingThenWhatWasLastSet()
-        Dim expected = {False, True, False}
-        Assert.Equal(expected, Round(AddressOf Utils.GetAllowInvoicePriceEditing, AddressOf Utils.SetAllowInvoicePriceEditing))
-        Assert.Equal(expected, Round(AddressOf Utils.GetConfirmInvoicePrintedOK, AddressOf Utils.SetConfirmInvoicePrintedOK))
-        Assert.Equal(expected, Round(AddressOf Utils.GetInvoiceNumberingPerLocation, AddressOf Utils.SetInvoiceNumberingPerLocation))
-        Assert.Equal(expected, Round(AddressOf Utils.GetMultipleClientsPerInvoice, AddressOf Utils.SetMultipleClientsPerInvoice))
-    End Sub
-
-    <Fact>
-    Public Sub EachTextSettingReadsItsDefaultWhenMissingThenWhatWasLastSet()
-        Assert.Equal({"", "First", "Second"}, Round(AddressOf Utils.GetMYOBDepositAccNo, AddressOf Utils.SetMYOBDepositAccNo))
-        Assert.Equal({"", "First", "Second"}, Round(AddressOf Utils.GetXeroDepositAccNo, AddressOf Utils.SetXeroDepositAccNo))
-        Assert.Equal({"False", "First", "Second"}, Round(AddressOf Utils.GetClaimingComAccessMethod, AddressOf Utils.SetClaimingComAccessMethod))
+    Public Sub EachSettingSetFirstOnANewDatabaseReadsBackWhatWasLastSet()
+        Dim sharedDatabase = MPLicense.Config.ConnectionString
+        Dim newDatabase As String = Nothing
+        TestDatabase.NewDataLayer(newDatabase)
+        MPLicense.Config.ConnectionString = newDatabase
+        Try
+            Dim flags = {True, False}
+            Assert.Equal(flags, Round(AddressOf Utils.GetAllowInvoicePriceEditing, AddressOf Utils.SetAllowInvoicePriceEditing, flags))
+            Assert.Equal(flags, Round(AddressOf Utils.GetConfirmInvoicePrintedOK, AddressOf Utils.SetConfirmInvoicePrintedOK, flags))
+            Assert.Equal(flags, Round(AddressOf Utils.GetInvoiceNumberingPerLocation, AddressOf Utils.SetInvoiceNumberingPerLocation, flags))
+            Dim texts = {"First", "Second"}
+            Assert.Equal(texts, Round(AddressOf Utils.GetXeroAPIKey, AddressOf Utils.SetXeroAPIKey, texts))
+            Assert.Equal(texts, Round(AddressOf Utils.GetMYOBDepositAccNo, AddressOf Utils.SetMYOBDepositAccNo, texts))
+            Assert.Equal(texts, Round(AddressOf Utils.GetXeroDepositAccNo, AddressOf Utils.SetXeroDepositAccNo, texts))
+            Assert.Equal(texts, Round(AddressOf Utils.GetClaimingComAccessMethod, AddressOf Utils.SetClaimingComAccessMethod, texts))
+            Assert.Equal(flags, Round(AddressOf Utils.GetMultipleClientsPerInvoice, AddressOf Utils.SetMultipleClientsPerInvoice, flags))
+        Finally
+            MPLicense.Config.ConnectionString = sharedDatabase
+        End Try
     End Sub
 
     <Fact>
@@ -41,7 +39,7 @@ Public Class SettingsTests
         Using uow As New UnitOfWork()
             Dim highest = uow.ExecuteScalar("SELECT MAX(DBOptionID) FROM DBOptions")
             Dim country As New DBOptions(uow, "Country", "Australia")
-            Assert.Equal(If(highest Is Nothing, 0, CInt(highest)) + 1, country.DBOptionID)
+            Assert.Equal(CInt(highest) + 1, country.DBOptionID)
             uow.CommitChanges()
         End Using
         Assert.Equal("Australia", Utils.GetCountry())

@@ -13,17 +13,23 @@ Public Module TestDatabase
 
     Public Sub EnsureReady()
         If _ready Then Return
-        Dim databaseFile = Path.Combine(Path.GetTempPath(), "vellaLix-tests-" & Guid.NewGuid().ToString("N") & ".db")
-        Dim connectionString = "Data Source=" & databaseFile
-        XpoDefault.DataLayer = XpoDefault.GetDataLayer(connectionString, AutoCreateOption.DatabaseAndSchema)
+        Dim connectionString As String = Nothing
+        XpoDefault.DataLayer = NewDataLayer(connectionString)
         MPLicense.Config.ConnectionString = connectionString
-        Using uow As New UnitOfWork()
-            uow.UpdateSchema(GetType(Client).Assembly)
-            uow.ExecuteNonQuery(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database.sql")))
-        End Using
         _ready = True
         SignIn(NewUser(2))
     End Sub
+
+    ''' <summary>A new SQLite file with the tables and the database script, as the example makes it.</summary>
+    Public Function NewDataLayer(Optional ByRef connectionString As String = Nothing) As IDataLayer
+        connectionString = "Data Source=" & Path.Combine(Path.GetTempPath(), "vellaLix-tests-" & Guid.NewGuid().ToString("N") & ".db")
+        Dim layer = XpoDefault.GetDataLayer(connectionString, AutoCreateOption.DatabaseAndSchema)
+        Using uow As New UnitOfWork(layer)
+            uow.UpdateSchema(GetType(Client).Assembly)
+            uow.ExecuteNonQuery(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database.sql")))
+        End Using
+        Return layer
+    End Function
 
     ''' <summary>Saves a new user with the given role, as the host does.</summary>
     Public Function NewUser(roleID As Integer, Optional firstName As String = "Test", Optional lastName As String = "User") As Users
