@@ -241,8 +241,8 @@ Public Class Locations : Inherits MPBaseObject
         ' This query uses the raw table name Locations, so it depends on the table name matching
         ' the class name.
         Dim i As Object = Session.ExecuteScalar("SELECT Max(LocationID) FROM Locations")
-        If IsNothing(i) Then
-            ' When the query returns Nothing, numbering starts at 0.
+        If IsNothing(i) OrElse IsDBNull(i) Then
+            ' When the query returns Nothing or NULL (no location yet), numbering starts at 0.
             LocationID = 0
         Else
             ' The new ID is one more than the highest stored ID. For example, a highest ID of 7

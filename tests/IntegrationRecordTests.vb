@@ -6,14 +6,18 @@ Public Class IntegrationRecordTests
     <Fact>
     Public Sub AnArgusEndpointKeepsItsCategoriesAndTheirPractitioners()
         Dim key As Integer
+        Dim addresses As ArgusServiceAddress()
         Using uow As New UnitOfWork()
             Dim endpoint As New ArgusEndpoint(uow) With {.ArgusServerHostnameIP = "argus.local", .ArgusServerPort = 8443, .SiteName = "Main"}
             Dim category As New ArgusServiceCategory(uow) With {.ArgusEndpoint = endpoint, .ServiceCategory = "Psychology"}
             Dim practitioner As New ArgusServicePractitioner(uow) With {.ArgusServiceCategory = category}
+            addresses = {New ArgusServiceAddress(uow), New ArgusServiceAddress(uow)}
             uow.CommitChanges()
             key = endpoint.ArgusEndpointID
         End Using
         Using session As New Session()
+            Dim ids = addresses.Select(Function(a) session.GetObjectByKey(Of ArgusServiceAddress)(a.ArgusServiceAddressID).ArgusServiceAddressID).Distinct()
+            Assert.Equal(2, ids.Count())
             Dim endpoint = session.GetObjectByKey(Of ArgusEndpoint)(key)
             Assert.False(endpoint.DefaultEndpoint)
             Assert.Equal(8443, endpoint.ArgusServerPort)

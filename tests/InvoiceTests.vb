@@ -205,12 +205,12 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
-    Public Sub ASecondLocationGetsTheNextID()
-        Using uow As New UnitOfWork()
+    Public Sub LocationsOfANewDatabaseAreNumberedFromZero()
+        Using uow As New UnitOfWork(TestDatabase.NewDataLayer())
             Dim first As New Locations(uow) With {.Location = "First site"}
+            Assert.Equal(0, first.LocationID)
             uow.CommitChanges()
-            Dim second As New Locations(uow) With {.Location = "Second site"}
-            Assert.Equal(first.LocationID + 1, second.LocationID)
+            Assert.Equal(1, New Locations(uow) With {.Location = "Second site"}.LocationID)
         End Using
     End Sub
 

@@ -70,6 +70,7 @@ Public Class ReconciliationTests
         Using uow As New UnitOfWork()
             unpaidKey = Claim(uow, merchant, 100D, 40D, day, "PAY", "1001").GLGUID
             settledKey = Claim(uow, merchant, 50D, 50D, day.AddHours(2), "NEW", "1002").GLGUID
+            Claim(uow, merchant, 30D, 30D, day.AddHours(1), "NEW", "1003").HealthFundClaims(0).TransactionDateTime = Date.MinValue
             uow.CommitChanges()
         End Using
 
@@ -82,8 +83,9 @@ Public Class ReconciliationTests
         Assert.Equal(unpaidKey, unpaid("GLGUID"))
 
         Dim payments = vwHealthPointPaymentsReconciliation.GetPaymentsData("2037.08.21", "2037.08.22", merchant).Cast(Of ViewRecord)().ToList()
-        Assert.Equal({"1002", "1001"}, payments.Select(Function(r) CStr(r("TransactionID"))))
-        Assert.Equal({50D, 100D}, payments.Select(Function(r) CDec(r("TotalClaimAmount"))))
+        Assert.Equal({"1003", "1002", "1001"}, payments.Select(Function(r) CStr(r("TransactionID"))))
+        Assert.Equal({30D, 50D, 100D}, payments.Select(Function(r) CDec(r("TotalClaimAmount"))))
+        Assert.Equal(day.AddHours(1).AddDays(1), CDate(payments(0)("TransactionDateTime")))
 
         Using session As New Session()
             Dim invoice = session.GetObjectByKey(Of GeneralLedger)(unpaidKey)

@@ -263,6 +263,7 @@ Namespace DevExpress.Xpo
                 If obj.IsNew Then
                     sql = "INSERT INTO [" & info.TableName & "] (" & String.Join(", ", cols.Select(Function(c) "[" & c.ColumnName & "]")) & ") VALUES (" &
                         String.Join(", ", cols.Select(Function(c, i) "@v" & i)) & ")"
+                    If cols.Count = 0 Then sql = "INSERT INTO [" & info.TableName & "] DEFAULT VALUES"
                 Else
                     sql = "UPDATE [" & info.TableName & "] SET " & String.Join(", ", cols.Select(Function(c, i) "[" & c.ColumnName & "] = @v" & i)) &
                         " WHERE [" & key.ColumnName & "] = @v" & cols.Count
@@ -580,6 +581,8 @@ Namespace DevExpress.Xpo
             If TypeOf value Is PersistentBase Then Return ToDb(KeyOf(DirectCast(value, PersistentBase)))
             If TypeOf value Is Guid Then Return DirectCast(value, Guid).ToString("D")
             If TypeOf value Is Boolean Then Return If(DirectCast(value, Boolean), 1L, 0L)
+            ' An unset date (DateTime.MinValue) is stored as NULL, as XPO does; NULL reads back as MinValue.
+            If TypeOf value Is DateTime AndAlso DirectCast(value, DateTime) = DateTime.MinValue Then Return DBNull.Value
             If TypeOf value Is DateTime Then Return DirectCast(value, DateTime).ToString(DateFormat, Invariant)
             If TypeOf value Is Decimal Then Return CDbl(value)
             If TypeOf value Is [Enum] Then Return Convert.ToInt64(value)
@@ -616,7 +619,9 @@ Namespace DevExpress.Xpo
             End If
             If target.IsEnum Then Return [Enum].ToObject(target, Convert.ToInt64(value, Invariant))
             If target Is GetType(String) Then
-                If TypeOf value Is DateTime Then Return DirectCast(value, DateTime).ToString(DateFormat, Invariant)
+                ' An unset date (DateTime.MinValue) is stored as NULL, as XPO does; NULL reads back as MinValue.
+            If TypeOf value Is DateTime AndAlso DirectCast(value, DateTime) = DateTime.MinValue Then Return DBNull.Value
+            If TypeOf value Is DateTime Then Return DirectCast(value, DateTime).ToString(DateFormat, Invariant)
                 Return Convert.ToString(value, Invariant)
             End If
             If target Is GetType(String()) Then Return value.ToString().Split(ChrW(10))

@@ -37,11 +37,11 @@ Namespace DevExpress.Xpo
             Return DirectCast(TSql.Run(Layer, sql, TSql.Positional(parameters), True), DB.SelectedData)
         End Function
 
-        ''' <summary>First column of the first row; NULL or no row gives Nothing.</summary>
+        ''' <summary>First column of the first row, DBNull.Value where it is NULL; no row or column gives Nothing.</summary>
         Public Function ExecuteScalar(sql As String) As Object
             Dim data = ExecuteQuery(sql)
             If data.Rows.Count = 0 OrElse data.ColumnNames.Count = 0 Then Return Nothing
-            Return data.Rows(0)(0)
+            Return If(data.Rows(0)(0), DBNull.Value)
         End Function
 
         ''' <summary>Rows affected. A script of batches separated by GO lines runs batch by batch.</summary>
@@ -264,6 +264,8 @@ Namespace DevExpress.Xpo
                                  Function(c) String.Format("strftime('%Y-%m-%d %H:%M:%f', replace(replace(substr({0},1,10),'.','-'),'/','-')||substr({0},11))", c.Groups(1).Value),
                                  RegexOptions.IgnoreCase)
             code = Regex.Replace(code, "\bNEWID\s*\(\s*\)", NewIdSql, RegexOptions.IgnoreCase)
+            ' a uniqueidentifier column compares GUID text without regard to case, as the stand-in's own tables do
+            If Regex.IsMatch(code, "^(ALTER|CREATE)\s+TABLE\b", Opt) Then code = Regex.Replace(code, "\buniqueidentifier\b", "UNIQUEIDENTIFIER COLLATE NOCASE", RegexOptions.IgnoreCase)
             ' + beside a string literal is concatenation
             code = Regex.Replace(code, "(" & Mark & "\d+" & Mark & ")\s*\+", "$1 ||")
             code = Regex.Replace(code, "\+\s*(?=" & Mark & ")", "|| ")
