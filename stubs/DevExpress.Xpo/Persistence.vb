@@ -619,9 +619,7 @@ Namespace DevExpress.Xpo
             End If
             If target.IsEnum Then Return [Enum].ToObject(target, Convert.ToInt64(value, Invariant))
             If target Is GetType(String) Then
-                ' An unset date (DateTime.MinValue) is stored as NULL, as XPO does; NULL reads back as MinValue.
-            If TypeOf value Is DateTime AndAlso DirectCast(value, DateTime) = DateTime.MinValue Then Return DBNull.Value
-            If TypeOf value Is DateTime Then Return DirectCast(value, DateTime).ToString(DateFormat, Invariant)
+                If TypeOf value Is DateTime Then Return DirectCast(value, DateTime).ToString(DateFormat, Invariant)
                 Return Convert.ToString(value, Invariant)
             End If
             If target Is GetType(String()) Then Return value.ToString().Split(ChrW(10))
