@@ -3,10 +3,6 @@ Public Class ExportTests
         TestDatabase.EnsureReady()
     End Sub
 
-    Private Shared Function Unique(prefix As String) As String
-        Return prefix & Guid.NewGuid().ToString("N").Substring(0, 9)
-    End Function
-
     <Fact>
     Public Sub AddressAndEmailExportsGiveEachColumnOfMailingListClientsUnderItsOwnName()
         Dim lastName = Unique("Mailed")

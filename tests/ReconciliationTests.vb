@@ -5,10 +5,6 @@ Public Class ReconciliationTests
         TestDatabase.EnsureReady()
     End Sub
 
-    Private Shared Function Unique(prefix As String) As String
-        Return prefix & Guid.NewGuid().ToString("N").Substring(0, 9)
-    End Function
-
     ''' <summary>A payment (ledger type 1) of the given type, with its terminal record when a merchant is given.</summary>
     Private Shared Sub Pay(uow As UnitOfWork, client As Client, paymentType As Guid, amount As Decimal, time As Date, merchant As String)
         Dim gl As New GeneralLedger(uow) With {.Client = client, .GLTransactionTypeID = 1, .GLAmount = amount, .GLPaymentTypeGUID = paymentType, .GLTransactionDateTime = time}

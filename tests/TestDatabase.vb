@@ -31,6 +31,11 @@ Public Module TestDatabase
         Return layer
     End Function
 
+    ''' <summary>The prefix with a part of a new GUID, so a test finds its own rows by name.</summary>
+    Public Function Unique(prefix As String) As String
+        Return prefix & Guid.NewGuid().ToString("N").Substring(0, 9)
+    End Function
+
     ''' <summary>Saves a new user with the given role, as the host does.</summary>
     Public Function NewUser(roleID As Integer, Optional firstName As String = "Test", Optional lastName As String = "User") As Users
         EnsureReady()
