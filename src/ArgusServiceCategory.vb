@@ -94,7 +94,7 @@ Public ReadOnly Property ArgusServiceID As OperandProperty
 End Property
 Public ReadOnly Property ArgusEndpointID As OperandProperty
     Get
-	Return New OperandProperty(GetNestedName("ArgusEndpointID"))
+	Return New OperandProperty(GetNestedName("ArgusEndpoint"))
     End Get
 End Property
 Public ReadOnly Property ServiceCategory As OperandProperty
