@@ -51,7 +51,7 @@ Public Class Audit
             Return fDate
         End Get
         Set(ByVal value As DateTime)
-            SetPropertyValue(Of DateTime)("Date", fDate, value)
+            SetPropertyValue(Of DateTime)("AuditDate", fDate, value)
         End Set
     End Property
     Public Property Action() As Action
