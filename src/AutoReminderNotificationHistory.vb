@@ -91,7 +91,7 @@ Public Class AutoReminderNotificationHistory
 
     ''' <summary>
     ''' The next ARNHID is the stored maximum plus one. For example, a maximum of 7 gives 8, and an
-    ''' empty table gives 1. Only rows already saved to the database are counted.
+    ''' empty table gives 1. Records not yet saved in the same session are counted too.
     ''' </summary>
     Public Overrides Sub AfterConstruction()
         MyBase.AfterConstruction()
@@ -107,6 +107,9 @@ Public Class AutoReminderNotificationHistory
         Else
             fARNHID = 1
         End If
+        For Each other In Session.GetObjectsToSave().OfType(Of AutoReminderNotificationHistory)()
+            If other IsNot Me AndAlso other.ARNHID >= fARNHID Then fARNHID = other.ARNHID + 1
+        Next
         ' The separate lookup session is released once the number is known.
         uow.Dispose()
     End Sub
