@@ -382,6 +382,8 @@ Public Class ClientAccessHelper
 
         Next
 
+        _uow.Dispose()
+
         ' Created before any user is processed, because ProcessRoleUserPermissions appends to it.
         lstDetailedResults = New List(Of ClientAccessDetailedResults)
         ' With ca given, only the non-primary levels are copied into that object. Nothing is
@@ -402,9 +404,11 @@ Public Class ClientAccessHelper
                     End If
                 Next
             Else
-                ' Missing rows are inserted first so the updates that follow cover every eligible
-                ' client of this user.
-                LoadMissingClientAccessRecordsForUser(User)
+                ' Outside preview, missing rows are inserted first so the updates that follow cover
+                ' every eligible client of this user.
+                If Not Preview Then
+                    LoadMissingClientAccessRecordsForUser(User)
+                End If
                 ProcessRoleUserPermissions(Preview, ExcludeManualUpdates, User, tmpDemoValue, tmpHistValue, tmpConsValue, tmpDocValue, tmpPDemoValue, tmpPHistValue, tmpPConsValue, tmpPDocValue)
             End If
         End If
@@ -512,10 +516,6 @@ Public Class ClientAccessHelper
 
             End If
 
-            intDemoCount = intDemoCount / 2
-            intHistCount = intHistCount / 2
-            intConsulCount = intConsulCount / 2
-            intDocCount = intDocCount / 2
         End If
 
         ' One result per user is appended to lstDetailedResults.
