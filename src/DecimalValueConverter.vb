@@ -21,6 +21,9 @@ Public Class DecimalValueConverter
     End Function
 
     Public Overrides Function ConvertFromStorageType(ByVal value As Object) As Object
+        If TypeOf value Is String AndAlso CStr(value) = "" Then
+            Return 0D
+        End If
         Return Convert.ToDecimal(value)
     End Function
 End Class
