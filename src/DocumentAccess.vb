@@ -51,7 +51,7 @@ Public Class DocumentAccess
     ''' Stored in the ContactGUID column. NoForeignKey leaves the database without a constraint, so
     ''' a GUID with no matching contact is not rejected.
     ''' </summary>
-    <Persistent("ContactGUID"), Association("Contact-DocumentAccess"), Aggregated, NoForeignKey> _
+    <Persistent("ContactGUID"), Association("Contact-DocumentAccess"), NoForeignKey> _
     Public Property Contact() As Contacts
         Get
             Return _contact
@@ -117,13 +117,13 @@ Public Class DocumentAccess
 
         Public ReadOnly Property ContactGUID() As OperandProperty
             Get
-                Return New OperandProperty(MyBase.GetNestedName(ContactGUIDFieldName))
+                Return New OperandProperty(MyBase.GetNestedName("Contact"))
             End Get
         End Property
 
         Public ReadOnly Property UserID() As OperandProperty
             Get
-                Return New OperandProperty(MyBase.GetNestedName(UserIDFieldName))
+                Return New OperandProperty(MyBase.GetNestedName("User"))
             End Get
         End Property
 
