@@ -66,7 +66,7 @@ Public Class Permissions
     MyBase.AfterConstruction()
 
     ' Set the primary key
-    Dim Session As New Session(XpoDefault.DataLayer)
+    Using Session As New Session(XpoDefault.DataLayer)
     Dim Sort As New SortProperty("PermissionID", DevExpress.Xpo.DB.SortingDirection.Descending)
     Dim Permissions As New DevExpress.Xpo.XPCollection(Of Permissions)(Session, Nothing, Sort)
 
@@ -79,6 +79,12 @@ Public Class Permissions
     Else
       PermissionID = 1000
     End If
+
+    ' Permissions created in this session but not yet committed also hold keys.
+    For Each Other In Me.Session.GetObjectsToSave().OfType(Of Permissions)()
+      If Other IsNot Me AndAlso Other.PermissionID >= PermissionID Then PermissionID = Other.PermissionID + 1
+    Next
+    End Using
 
 
   End Sub

@@ -229,6 +229,11 @@ Namespace DevExpress.Xpo
             Return list
         End Function
 
+        ''' <summary>The new and changed objects that saving or committing would write.</summary>
+        Public Function GetObjectsToSave() As ICollection
+            Return NewObjects.Concat(AllLoaded().Where(Function(o) o.Modified)).Distinct().ToList()
+        End Function
+
         Friend Sub ObjectCreated(obj As PersistentBase)
             NewObjects.Add(obj)
             Stamp += 1
