@@ -155,12 +155,12 @@ Public Class Phone : Inherits MPBaseObject
         End Property
 
         ''' <summary>
-        ''' Names starting with f refer to private fields and the others to public properties, so
+        ''' Names starting with f name the same persistent member as the matching public property, so
         ''' criteria can use either.
         ''' </summary>
         Public ReadOnly Property fPhoneNo() As OperandProperty
             Get
-                Return New OperandProperty(GetNestedName("fPhoneNo"))
+                Return New OperandProperty(GetNestedName("PhoneNo"))
             End Get
         End Property
 
@@ -172,7 +172,7 @@ Public Class Phone : Inherits MPBaseObject
 
         Public ReadOnly Property fPhoneExtension() As OperandProperty
             Get
-                Return New OperandProperty(GetNestedName("fPhoneExtension"))
+                Return New OperandProperty(GetNestedName("PhoneExtension"))
             End Get
         End Property
 
@@ -184,7 +184,7 @@ Public Class Phone : Inherits MPBaseObject
 
         Public ReadOnly Property fPrimaryPhone() As OperandProperty
             Get
-                Return New OperandProperty(GetNestedName("fPrimaryPhone"))
+                Return New OperandProperty(GetNestedName("PrimaryPhone"))
             End Get
         End Property
 
@@ -196,7 +196,7 @@ Public Class Phone : Inherits MPBaseObject
 
         Public ReadOnly Property fPhoneGUID() As OperandProperty
             Get
-                Return New OperandProperty(GetNestedName("fPhoneGUID"))
+                Return New OperandProperty(GetNestedName("PhoneGUID"))
             End Get
         End Property
 
