@@ -66,7 +66,7 @@ Public Class UserPermissions
     MyBase.AfterConstruction()
 
     ' Set the primary key
-    Dim Session As New Session(XpoDefault.DataLayer)
+    Using Session As New Session(XpoDefault.DataLayer)
     Dim Sort As New SortProperty("UserPermissionID", DevExpress.Xpo.DB.SortingDirection.Descending)
     Dim UserPermissions As New DevExpress.Xpo.XPCollection(Of UserPermissions)(Session, Nothing, Sort)
 
@@ -78,6 +78,7 @@ Public Class UserPermissions
     Else
       UserPermissionID = 1
     End If
+    End Using
 
   End Sub
 #End Region
