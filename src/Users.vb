@@ -798,9 +798,9 @@ Public Class Users
 		SendEmailOnAppointmentChanges = False
 		UseBusinessMedicareCertificate = True
 		UseBusinessTyroMerchantID = True
-		' New users start with IsAdmin True and AccessLevelID 2. Callers that want a restricted
-		' user must clear these before saving.
-		IsAdmin = True
+		' New users start with IsAdmin False and AccessLevelID 2. Callers that want an administrator
+		' must set IsAdmin before saving.
+		IsAdmin = False
 		AccessLevelID = 2
 	End Sub
 
