@@ -23,6 +23,12 @@ Public Class Utils
                 .CommandText = "SELECT DBOptionValue FROM DBOptions WHERE DBOption = 'AllowInvoicePriceEditing'"
                 .Connection.Open()
                 Dim rdr As Object = .ExecuteScalar
+                If rdr Is Nothing Then
+                    'so there is no entry in the lookups table for this value - should not happen - so insert a default value
+                    .CommandText = "INSERT INTO DBOptions( DBOption, DBOptionValue) VALUES  ( 'AllowInvoicePriceEditing', 'False')"
+                    .ExecuteNonQuery()
+                    rdr = "False"
+                End If
 
                 Select Case CStr(rdr).ToLower
                     Case "false"
@@ -32,9 +38,7 @@ Public Class Utils
                 End Select
             End With
         Catch ex As Exception
-            'so there is no entry in the lookups table for this value - should not happen - so insert a default value
-            cmd.CommandText = "INSERT INTO DBOptions( DBOption, DBOptionValue) VALUES  ( 'AllowInvoicePriceEditing', 'False')"
-            cmd.ExecuteNonQuery()
+            'the value could not be read - use the default
             pratIsNFP = False
         Finally
             cmd.Connection.Close()
@@ -390,6 +394,12 @@ Public Class Utils
                 .CommandText = "SELECT DBOptionValue FROM DBOptions WHERE DBOption = 'ConfirmInvoicePrintedOK'"
                 .Connection.Open()
                 Dim rdr As Object = .ExecuteScalar
+                If rdr Is Nothing Then
+                    'so there is no entry in the lookups table for this value - should not happen - so insert a default value
+                    .CommandText = "INSERT INTO DBOptions( DBOption, DBOptionValue) VALUES  ( 'ConfirmInvoicePrintedOK', 'False')"
+                    .ExecuteNonQuery()
+                    rdr = "False"
+                End If
 
                 Select Case CStr(rdr).ToLower
                     Case "false"
@@ -399,9 +409,7 @@ Public Class Utils
                 End Select
             End With
         Catch ex As Exception
-            'so there is no entry in the lookups table for this value - should not happen - so insert a default value
-            cmd.CommandText = "INSERT INTO DBOptions( DBOption, DBOptionValue) VALUES  ( 'ConfirmInvoicePrintedOK', 'False')"
-            cmd.ExecuteNonQuery()
+            'the value could not be read - use the default
             pratIsNFP = False
         Finally
             cmd.Connection.Close()
