@@ -82,6 +82,6 @@ Public Class vwEFTPOSReconciliation
        <Key()> _
        Public Property AppointmentGUID As Guid
 
-       Public Property ReferralGUID As Decimal
+       Public Property ReferralGUID As Guid
 
    End Class
