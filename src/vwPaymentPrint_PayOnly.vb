@@ -1,7 +1,7 @@
 Imports DevExpress.Xpo
 Imports DevExpress.Xpo.DB
 Public Class vwPaymentPrint_PayOnly
-    Private Shared strSQL As String = "SELECT TM1.[GLGUID], TM1.[ClientGUID], TM1.[GLAmount], TM1.[GLTransactionDateTime], TM1.[GLPaymentTypeGUID], T4.[PaymentType], TM1.[GLTransactionNotes], TM1.[GLEntryCreatedBy], T3.[UserFirstName], T3.[UserLastName], TM1.[GLLocationID], TM1.[GLID], T2.[FriendlyClientID], T2.[ClientLastUpdatedBy] AS ClientLastUpdatedBy, T2.[PreferredPaymentTypeGUID] AS PreferredPaymentTypeGUID, T2.[LastName], T2.[FirstName] FROM ((([GeneralLedger] TM1 INNER JOIN [Client] T2 ON T2.[ClientGUID] = TM1.[ClientGUID]) LEFT JOIN [Users] T3 ON T3.[UserID] = T2.[ClientLastUpdatedBy]) LEFT JOIN [PaymentTypes] T4 ON T4.[PaymentTypeGUID] = T2.[PreferredPaymentTypeGUID]) {0} {1} "
+    Private Shared strSQL As String = "SELECT TM1.[GLGUID], TM1.[ClientGUID], TM1.[GLAmount], TM1.[GLTransactionDateTime], TM1.[GLPaymentTypeGUID], T4.[PaymentType], TM1.[GLTransactionNotes], TM1.[GLEntryCreatedBy], T3.[UserFirstName], T3.[UserLastName], TM1.[GLLocationID], TM1.[GLID], T2.[FriendlyClientID], T2.[ClientLastUpdatedBy] AS ClientLastUpdatedBy, T2.[PreferredPaymentTypeGUID] AS PreferredPaymentTypeGUID, T2.[LastName], T2.[FirstName] FROM ((([GeneralLedger] TM1 INNER JOIN [Client] T2 ON T2.[ClientGUID] = TM1.[ClientGUID]) LEFT JOIN [Users] T3 ON T3.[UserID] = T2.[ClientLastUpdatedBy]) LEFT JOIN [PaymentTypes] T4 ON T4.[PaymentTypeGUID] = TM1.[GLPaymentTypeGUID]) {0} {1} "
     Private Shared whereString As String = ""
     Private Shared orderBy As String = ""
 
