@@ -144,7 +144,7 @@ Public Class AutoReminderHistory
         MyBase.AfterConstruction()
 
         ' The lookup uses its own session on XpoDefault.DataLayer, so it reads only what the
-        ' database already holds. It does not see objects the caller's session has not yet saved.
+        ' database already holds. Objects the caller's session has not yet saved are added below.
         Dim uow As New DevExpress.Xpo.Session(XpoDefault.DataLayer)
         Dim sorting As New SortProperty("ARHID", DevExpress.Xpo.DB.SortingDirection.Descending)
         Dim xpc As New XPCollection(Of AutoReminderHistory)(uow, Nothing, sorting)
@@ -159,6 +159,9 @@ Public Class AutoReminderHistory
         Else
             fARHID = 1
         End If
+        For Each other In Session.GetObjectsToSave().OfType(Of AutoReminderHistory)()
+            If other IsNot Me AndAlso other.ARHID >= fARHID Then fARHID = other.ARHID + 1
+        Next
         ' The lookup session is closed here. If the query above throws, it is left open.
         uow.Dispose()
     End Sub
