@@ -44,9 +44,9 @@ Public Class StateRegion
     End Sub
     Public Overrides Sub AfterConstruction()
         MyBase.AfterConstruction()
-        ' A separate session on the shared data layer reads only saved rows, so unsaved
-        ' records in the caller's session do not count toward the highest key.
-        Dim s As New Session(XpoDefault.DataLayer)
+        ' A separate session on the shared data layer reads only saved rows; unsaved
+        ' records in the caller's session are counted after it.
+        Using s As New Session(XpoDefault.DataLayer)
         Dim srt As New SortProperty("StateID", DevExpress.Xpo.DB.SortingDirection.Descending)
         Dim selSt As New XPCollection(Of StateRegion)(s, Nothing, srt)
         ' Sorted descending, one row is enough to find the current maximum.
@@ -60,6 +60,10 @@ Public Class StateRegion
             ' With no stored rows, numbering starts at 1.
             fStateID = 1
         End If
+        End Using
+        For Each other In Session.GetObjectsToSave().OfType(Of StateRegion)()
+            If other IsNot Me AndAlso other.StateID >= fStateID Then fStateID = other.StateID + 1
+        Next
 
     End Sub
     Private Shared _Fields As FieldsClass
@@ -76,7 +80,7 @@ Public Class StateRegion
     Public Class FieldsClass
         Inherits DevExpress.Xpo.PersistentBase.FieldsClass
         Public Const StateIDFieldName As String = "StateID"
-        Public Const StateRegionFieldName As String = "StateRegion"
+        Public Const StateRegionFieldName As String = "StateRegion_"
         Public Const PostcodeFieldName As String = "Postcode"
         Public Sub New()
             MyBase.New()
