@@ -38,7 +38,8 @@ Public Class ClientAccessTests
             Assert.Equal({0, 0, 0, 0}, Levels(rows.Single(Function(r) r.Client.ClientGUID = plain)))
         End Using
 
-        helper.ResetAllDefaultClientAccessPermissions(False, True, role)
+        Dim applied = Assert.Single(helper.ResetAllDefaultClientAccessPermissions(False, True, role))
+        Assert.Equal({preview.Demographics, preview.History, preview.Consultations, preview.Documents}, {applied.Demographics, applied.History, applied.Consultations, applied.Documents})
         Using session As New Session()
             Dim rows = RowsOf(session, user)
             Assert.Equal({2, 0, 0, 1}, Levels(rows.Single(Function(r) r.Client.ClientGUID = plain)))

@@ -42,6 +42,11 @@ Public Class CommunicationTests
             Dim second As New AutoReminderHistory(uow)
             Dim secondNotice As New AutoReminderNotificationHistory(uow)
             Assert.Equal({first.ARHID + 1, firstNotice.ARNHID + 1}, {second.ARHID, secondNotice.ARNHID})
+            ' Two unsaved in one unit of work take one number each.
+            Dim third As New AutoReminderHistory(uow)
+            Dim thirdNotice As New AutoReminderNotificationHistory(uow)
+            Assert.Equal({second.ARHID + 1, secondNotice.ARNHID + 1}, {third.ARHID, thirdNotice.ARNHID})
+            uow.CommitChanges()
         End Using
     End Sub
 End Class

@@ -192,8 +192,11 @@ Public Class InvoiceTests
     Public Sub PaymentPrintShowsThePaymentWithItsClient()
         Dim paymentKey As Guid
         Using uow As New UnitOfWork()
-            Dim payment = Entry(uow, New Client(uow) With {.FirstName = "Paying", .LastName = "Printer"}, 1)
+            Dim preferred As New PaymentTypes(uow) With {.PaymentType = "Cheque"}
+            Dim used As New PaymentTypes(uow) With {.PaymentType = "Card"}
+            Dim payment = Entry(uow, New Client(uow) With {.FirstName = "Paying", .LastName = "Printer", .PreferredPaymentTypeGUID = preferred.PaymentTypeGUID}, 1)
             payment.GLAmount = 42.5D
+            payment.GLPaymentTypeGUID = used.PaymentTypeGUID
             uow.CommitChanges()
             paymentKey = payment.GLGUID
         End Using
@@ -202,6 +205,7 @@ Public Class InvoiceTests
         Assert.Equal(42.5D, CDec(row("GLAmount")))
         Assert.Equal("Printer", row("LastName"))
         Assert.Equal("Paying", row("FirstName"))
+        Assert.Equal("Card", row("PaymentType"))
     End Sub
 
     <Fact>

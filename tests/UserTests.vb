@@ -13,6 +13,7 @@ Public Class UserTests
         Dim meeting = AccessTestData.NewClient(2, Date.MinValue, False)
         Dim user = TestDatabase.NewUser(AccessTestData.NewRole({4001, 4007}), "Brand", "New")
 
+        Assert.False(user.IsAdmin)
         Using session As New Session()
             Dim calendar = Assert.Single(CalendarsOf(session, user.UserID))
             Assert.Equal(user.UserID, calendar.Practitioner.UserID)
