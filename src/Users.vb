@@ -935,342 +935,342 @@ Public Class Users
 			Get
 				' GetNestedName combines the prefix given to the constructor with the field name.
 				' A FieldsClass created with no prefix yields the bare name.
-				Return CType(New OperandProperty(GetNestedName(UserIDFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserIDFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserTitleGUID As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserTitleGUIDFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserTitleGUIDFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserFirstName As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserFirstNameFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserFirstNameFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserLastName As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserLastNameFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserLastNameFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property LastLoggedOn As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(LastLoggedOnFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(LastLoggedOnFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UsersTimestamp As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UsersTimestampFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UsersTimestampFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserDateOfBirth As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserDateOfBirthFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserDateOfBirthFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserDateCreated As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserDateCreatedFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserDateCreatedFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserPassword As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserPasswordFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserPasswordFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property DefaultA4Printer As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(DefaultA4PrinterFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(DefaultA4PrinterFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property DefaultLabelPrinter As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(DefaultLabelPrinterFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(DefaultLabelPrinterFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserEmailAddress As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserEmailAddressFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserEmailAddressFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property MustChangePasswordAtLogin As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(MustChangePasswordAtLoginFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(MustChangePasswordAtLoginFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property RoleID As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(RoleIDFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(RoleIDFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property PractitionerQualifications1 As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(PractitionerQualifications1FieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(PractitionerQualifications1FieldName))
 			End Get
 		End Property
 		Public ReadOnly Property PractitionerQualifications2 As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(PractitionerQualifications2FieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(PractitionerQualifications2FieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserEnabled As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserEnabledFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserEnabledFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserABN As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserABNFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserABNFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserBankBSB As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserBankBSBFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserBankBSBFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserBankBranch As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserBankBranchFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserBankBranchFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserBankAccountNumber As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserBankAccountNumberFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserBankAccountNumberFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserBankAccountName As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserBankAccountNameFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserBankAccountNameFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserUseBusinessBankingDetails As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserUseBusinessBankingDetailsFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserUseBusinessBankingDetailsFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserUseBusinessABN As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserUseBusinessABNFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserUseBusinessABNFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserArgusEmailAddress As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserArgusEmailAddressFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserArgusEmailAddressFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserReferralNetAccount As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserReferralNetAccountFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserReferralNetAccountFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property WindowsUserLogon As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(WindowsUserLogonFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(WindowsUserLogonFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserReferralNetAccountPassword As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserReferralNetAccountPasswordFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserReferralNetAccountPasswordFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserMedicalObjectsID As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserMedicalObjectsIDFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserMedicalObjectsIDFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserHealthProviderID As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserHealthProviderIDFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserHealthProviderIDFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserHealthProviderIDStatus As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserHealthProviderIDStatusFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserHealthProviderIDStatusFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserArgusPassword As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserArgusPasswordFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserArgusPasswordFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserSMSTemplate As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserSMSTemplateFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserSMSTemplateFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserEmailTemplate As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserEmailTemplateFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserEmailTemplateFieldName))
 			End Get
 		End Property
 
 		Public ReadOnly Property UserConfirmationSMSTemplate As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserConfirmationSMSTemplateFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserConfirmationSMSTemplateFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property iCalID As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(iCalIDFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(iCalIDFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property GoogleLogin As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(GoogleLoginFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(GoogleLoginFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property GooglePwd As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(GooglePwdFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(GooglePwdFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property GCalId As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(GCalIdFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(GCalIdFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property LastGoogleSyncTime As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(LastGoogleSyncTimeFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(LastGoogleSyncTimeFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property LastGoogleEventTime As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(LastGoogleEventTimeFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(LastGoogleEventTimeFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property GoogleSyncEnabled As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(GoogleSyncEnabledFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(GoogleSyncEnabledFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property GSyncDaysPrev As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(GSyncDaysPrevFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(GSyncDaysPrevFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property GSyncDaysFwd As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(GSyncDaysFwdFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(GSyncDaysFwdFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property ProviderDetails As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(ProviderDetailsFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(ProviderDetailsFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property SendEmailOnAppointmentChanges As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(SendEmailOnAppointmentChangesFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(SendEmailOnAppointmentChangesFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserFirstLastName As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserFirstLastNameFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserFirstLastNameFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property SendDailyTaskList As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(SendDailyTaskListFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(SendDailyTaskListFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property OnlineBookingEnabled As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(OnlineBookingEnabledFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(OnlineBookingEnabledFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property OnlineBookingDefaultDuration As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(OnlineBookingDefaultDurationFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(OnlineBookingDefaultDurationFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UseBusinessMedicareCertificate As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UseBusinessMedicareCertificateFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UseBusinessMedicareCertificateFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserMedicareCertificateThumbprint As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserMedicareCertificateThumbprintFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserMedicareCertificateThumbprintFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UseBusinessTyroMerchantID As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UseBusinessTyroMerchantIDFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UseBusinessTyroMerchantIDFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UserTyroMerchantID As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UserTyroMerchantIDFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UserTyroMerchantIDFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property GoogleToken As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(GoogleTokenFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(GoogleTokenFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UnEncryptedPW As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UnEncryptedPWFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UnEncryptedPWFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property UnEncryptedGooglePW As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(UnEncryptedGooglePWFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(UnEncryptedGooglePWFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property ClientAccess As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(ClientAccessFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(ClientAccessFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property MYOBGUID As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(MYOBGUIDFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(MYOBGUIDFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property XeroGUID As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(XeroGUIDFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(XeroGUIDFieldName))
 			End Get
 		End Property
 
 
 		Public ReadOnly Property IsAdmin As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(IsAdminFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(IsAdminFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property AccessLevelID As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(AccessLevelIDFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(AccessLevelIDFieldName))
 			End Get
 		End Property
 
 
 		Public ReadOnly Property ClaimingComAccessMethod As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(ClaimingComAccessMethodFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(ClaimingComAccessMethodFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property ClaimingComClientID As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(ClaimingComClientIDFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(ClaimingComClientIDFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property ClaimingComClientSecret As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(ClaimingComClientSecretFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(ClaimingComClientSecretFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property ClaimingComAccessToken As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(ClaimingComAccessTokenFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(ClaimingComAccessTokenFieldName))
 			End Get
 		End Property
 		Public ReadOnly Property ClaimingComAccessTokenExpiry As OperandProperty
 			Get
-				Return CType(New OperandProperty(GetNestedName(ClaimingComAccessTokenExpiryFieldName)), OperandProperty)
+				Return New OperandProperty(GetNestedName(ClaimingComAccessTokenExpiryFieldName))
 			End Get
 		End Property
 	End Class
