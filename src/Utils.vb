@@ -16,7 +16,7 @@ Public Class Utils
     Public Shared Function GetAllowInvoicePriceEditing() As Boolean
         Dim cmd As IDbCommand = Config.getDBCommand()
 
-        Dim pratIsNFP As Boolean = False
+        Dim setValue As Boolean = False
 
         Try
             With cmd
@@ -32,19 +32,19 @@ Public Class Utils
 
                 Select Case CStr(rdr).ToLower
                     Case "false"
-                        pratIsNFP = False
+                        setValue = False
                     Case "true"
-                        pratIsNFP = True
+                        setValue = True
                 End Select
             End With
         Catch ex As Exception
             'the value could not be read - use the default
-            pratIsNFP = False
+            setValue = False
         Finally
             cmd.Connection.Close()
         End Try
 
-        Return pratIsNFP
+        Return setValue
     End Function
     Public Shared Function GetMYOBDepositAccNo() As String
         Dim cmd As IDbCommand = Config.getDBCommand()
@@ -284,7 +284,7 @@ Public Class Utils
     Public Shared Function GetMultipleClientsPerInvoice() As Boolean
         Dim cmd As IDbCommand = Config.getDBCommand()
 
-        Dim pratIsNFP As Boolean
+        Dim setValue As Boolean
 
         Try
             With cmd
@@ -294,20 +294,20 @@ Public Class Utils
 
                 Select Case CStr(rdr).ToLower
                     Case "false"
-                        pratIsNFP = False
+                        setValue = False
                     Case "true"
-                        pratIsNFP = True
+                        setValue = True
                 End Select
             End With
         Catch ex As Exception
             'so there is no entry in the lookups table for this value
             'this eventually would be flagged later up in the class.
-            pratIsNFP = False
+            setValue = False
         Finally
             cmd.Connection.Close()
         End Try
 
-        Return pratIsNFP
+        Return setValue
     End Function
 
     Public Shared Sub SetAllowInvoicePriceEditing(ByVal value As Boolean)
@@ -387,7 +387,7 @@ Public Class Utils
     Public Shared Function GetConfirmInvoicePrintedOK() As Boolean
         Dim cmd As IDbCommand = Config.getDBCommand()
 
-        Dim pratIsNFP As Boolean
+        Dim setValue As Boolean
 
         Try
             With cmd
@@ -403,19 +403,19 @@ Public Class Utils
 
                 Select Case CStr(rdr).ToLower
                     Case "false"
-                        pratIsNFP = False
+                        setValue = False
                     Case "true"
-                        pratIsNFP = True
+                        setValue = True
                 End Select
             End With
         Catch ex As Exception
             'the value could not be read - use the default
-            pratIsNFP = False
+            setValue = False
         Finally
             cmd.Connection.Close()
         End Try
 
-        Return pratIsNFP
+        Return setValue
     End Function
 
     Public Shared Function GetClaimingComAccessMethod() As String
