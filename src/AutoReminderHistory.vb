@@ -159,9 +159,7 @@ Public Class AutoReminderHistory
         Else
             fARHID = 1
         End If
-        For Each other In Session.GetObjectsToSave().OfType(Of AutoReminderHistory)()
-            If other IsNot Me AndAlso other.ARHID >= fARHID Then fARHID = other.ARHID + 1
-        Next
+        fARHID = AbovePendingKeys(Of AutoReminderHistory)(fARHID, Function(o) o.ARHID)
         ' The lookup session is closed here. If the query above throws, it is left open.
         uow.Dispose()
     End Sub

@@ -107,9 +107,7 @@ Public Class AutoReminderNotificationHistory
         Else
             fARNHID = 1
         End If
-        For Each other In Session.GetObjectsToSave().OfType(Of AutoReminderNotificationHistory)()
-            If other IsNot Me AndAlso other.ARNHID >= fARNHID Then fARNHID = other.ARNHID + 1
-        Next
+        fARNHID = AbovePendingKeys(Of AutoReminderNotificationHistory)(fARNHID, Function(o) o.ARNHID)
         ' The separate lookup session is released once the number is known.
         uow.Dispose()
     End Sub

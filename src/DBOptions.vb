@@ -125,9 +125,7 @@ Public Class DBOptions
         Dim MaxID As Integer
         MaxID = CInt(Session.ExecuteScalar("SELECT MAX(DBOptionID) FROM DBOptions"))
         DBOptionID = MaxID + 1
-        For Each other In Session.GetObjectsToSave().OfType(Of DBOptions)()
-            If other IsNot Me AndAlso other.DBOptionID >= DBOptionID Then DBOptionID = other.DBOptionID + 1
-        Next
+        DBOptionID = AbovePendingKeys(Of DBOptions)(DBOptionID, Function(o) o.DBOptionID)
 
     End Sub
 

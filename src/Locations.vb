@@ -249,9 +249,7 @@ Public Class Locations : Inherits MPBaseObject
             ' gives 8.
             LocationID = CInt(i) + 1
         End If
-        For Each other In Session.GetObjectsToSave().OfType(Of Locations)()
-            If other IsNot Me AndAlso other.LocationID >= LocationID Then LocationID = other.LocationID + 1
-        Next
+        LocationID = AbovePendingKeys(Of Locations)(LocationID, Function(o) o.LocationID)
 
         LocationInactive = False
         ' Me is required here. A bare System would resolve to the namespace.

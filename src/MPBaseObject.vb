@@ -23,6 +23,17 @@ Public Class MPBaseObject
     End Sub
 
     ''' <summary>
+    ''' Raises a key numbered from the stored maximum above the keys of the other unsaved objects
+    ''' of type T in this session, so objects created before one commit get keys of their own.
+    ''' </summary>
+    Protected Function AbovePendingKeys(Of T As MPBaseObject)(ByVal key As Integer, ByVal keyOf As Func(Of T, Integer)) As Integer
+        For Each other In Session.GetObjectsToSave().OfType(Of T)()
+            If other IsNot Me AndAlso keyOf(other) >= key Then key = keyOf(other) + 1
+        Next
+        Return key
+    End Function
+
+    ''' <summary>
     ''' The Audit and its detail rows are created in this object's own session, so they are
     ''' committed together with the record. The change list is not cleared here; OnSaved and
     ''' OnDeleted do that.

@@ -81,9 +81,7 @@ Public Class Permissions
     End If
 
     ' Permissions created in this session but not yet committed also hold keys.
-    For Each Other In Me.Session.GetObjectsToSave().OfType(Of Permissions)()
-      If Other IsNot Me AndAlso Other.PermissionID >= PermissionID Then PermissionID = Other.PermissionID + 1
-    Next
+    PermissionID = AbovePendingKeys(Of Permissions)(PermissionID, Function(o) o.PermissionID)
     End Using
 
 

@@ -61,9 +61,7 @@ Public Class StateRegion
             fStateID = 1
         End If
         End Using
-        For Each other In Session.GetObjectsToSave().OfType(Of StateRegion)()
-            If other IsNot Me AndAlso other.StateID >= fStateID Then fStateID = other.StateID + 1
-        Next
+        fStateID = AbovePendingKeys(Of StateRegion)(fStateID, Function(o) o.StateID)
 
     End Sub
     Private Shared _Fields As FieldsClass

@@ -78,9 +78,7 @@ Public Class UserPermissions
     Else
       UserPermissionID = 1
     End If
-    For Each Other In Me.Session.GetObjectsToSave().OfType(Of UserPermissions)()
-      If Other IsNot Me AndAlso Other.UserPermissionID >= UserPermissionID Then UserPermissionID = Other.UserPermissionID + 1
-    Next
+    UserPermissionID = AbovePendingKeys(Of UserPermissions)(UserPermissionID, Function(o) o.UserPermissionID)
     End Using
 
   End Sub
