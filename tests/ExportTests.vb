@@ -17,18 +17,26 @@ Public Class ExportTests
             unsubscribed = New Client(uow) With {.FirstName = "Bob", .LastName = lastName, .MailingList = False}
             address = New Address(uow) With {.Client = subscribed, .AddressLine1 = "1 First St", .Postcode = postcode}
             Dim other As New Address(uow) With {.Client = unsubscribed, .AddressLine1 = "2 Second St", .Postcode = postcode}
+            Dim mail As New Email(uow) With {.Client = subscribed, .EmailAddress = "ann@example.org", .PrimaryEmail = True}
+            Dim otherMail As New Email(uow) With {.Client = unsubscribed, .EmailAddress = "bob@example.org"}
+            Dim seen As New Appointments(uow) With {.Client = subscribed, .AppointmentStartTime = Today.AddDays(-20).AddHours(9)}
+            Dim cancelled As New Appointments(uow) With {.Client = subscribed, .AppointmentStartTime = Today.AddDays(-10), .AppointmentCancelled = True}
+            Dim booked As New Appointments(uow) With {.Client = subscribed, .AppointmentStartTime = Today.AddDays(10)}
             uow.CommitChanges()
         End Using
 
         Dim where = String.Format("WHERE T4.[MailingList] = 1 AND T4.[LastName] = '{0}'", lastName)
-        For Each view In {vwClientAddressExport.GetData(where), vwClientEmailExport.GetData(where)}
-            Dim row = Assert.Single(view)
-            Assert.Equal({address.AddressGUID.ToString(), subscribed.ClientGUID.ToString(), "F-1", "Ann", lastName, "F", "1 First St", "2000", "Sydney",
-                          "NSW", "Annie", address.Postcode.PostcodeGUID.ToString(), state.StateID.ToString()},
-                         {"AddressGUID", "ClientGUID", "FriendlyClientID", "FirstName", "LastName", "Gender", "AddressLine1", "Postcode", "Suburb",
-                          "StateRegion", "PreferredName", "PostcodeGUID", "StateID"}.Select(Function(name) Convert.ToString(row(name))))
-            Assert.True(CBool(row("MailingList")))
-        Next
+        Dim row = Assert.Single(vwClientAddressExport.GetData(where))
+        Assert.Equal({address.AddressGUID.ToString(), subscribed.ClientGUID.ToString(), "F-1", "Ann", lastName, "F", "1 First St", "2000", "Sydney",
+                      "NSW", "Annie", address.Postcode.PostcodeGUID.ToString(), state.StateID.ToString()},
+                     {"AddressGUID", "ClientGUID", "FriendlyClientID", "FirstName", "LastName", "Gender", "AddressLine1", "Postcode", "Suburb",
+                      "StateRegion", "PreferredName", "PostcodeGUID", "StateID"}.Select(Function(name) Convert.ToString(row(name))))
+        Assert.True(CBool(row("MailingList")))
+        row = Assert.Single(vwClientEmailExport.GetData(where))
+        Assert.Equal({subscribed.ClientGUID.ToString(), "Ann", lastName, "ann@example.org", "F-1", "Annie"},
+                     {"ClientGUID", "FirstName", "LastName", "EmailAddress", "FriendlyClientID", "PreferredName"}.Select(Function(name) Convert.ToString(row(name))))
+        Assert.True(CBool(row("PrimaryEmail")) And CBool(row("MailingList")))
+        Assert.Equal(Today.AddDays(-20).AddHours(9), CDate(row("LastAppointmentDate")))
     End Sub
 
     <Fact>

@@ -264,6 +264,8 @@ Namespace DevExpress.Xpo
                                  Function(c) String.Format("strftime('%Y-%m-%d %H:%M:%f', replace(replace(substr({0},1,10),'.','-'),'/','-')||substr({0},11))", c.Groups(1).Value),
                                  RegexOptions.IgnoreCase)
             code = Regex.Replace(code, "\bNEWID\s*\(\s*\)", NewIdSql, RegexOptions.IgnoreCase)
+            ' GETDATE() -> the local time now, in the text form the stand-in stores dates in
+            code = Regex.Replace(code, "\bGETDATE\s*\(\s*\)", "strftime('%Y-%m-%d %H:%M:%f', 'now', 'localtime')", RegexOptions.IgnoreCase)
             ' a uniqueidentifier column compares GUID text without regard to case, as the stand-in's own tables do
             If Regex.IsMatch(code, "^(ALTER|CREATE)\s+TABLE\b", Opt) Then code = Regex.Replace(code, "\buniqueidentifier\b", "UNIQUEIDENTIFIER COLLATE NOCASE", RegexOptions.IgnoreCase)
             ' + beside a string literal is concatenation
