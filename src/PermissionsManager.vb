@@ -168,11 +168,13 @@ Public Class PermissionsManager
 
     Private Shared _canViewAllClientNames As Boolean
     Private Shared _canViewAllClientNamesSet As Integer
+    Private Shared _canViewAllClientNamesUser As Users
     Private Shared ReadOnly Property CanViewAllClientNames() As Boolean
         Get
-            If _canViewAllClientNamesSet = 0 Then
+            If _canViewAllClientNamesSet = 0 OrElse _canViewAllClientNamesUser IsNot CurrentUser Then
                 _canViewAllClientNames = HasPermission4000()
                 _canViewAllClientNamesSet = 1
+                _canViewAllClientNamesUser = CurrentUser
             End If
             Return _canViewAllClientNames
         End Get

@@ -81,6 +81,9 @@ Public Class PermissionTests
         Assert.True(PermissionsManager.CanAccessClient(open))
         Assert.False(PermissionsManager.CanAccessClient(closed))
         Assert.Equal(1, PermissionsManager.CanEditAppointmentForClient(open))
+        Assert.Equal(0, PermissionsManager.CanEditAppointmentForClient(closed))
+        TestDatabase.SignIn(other)
+        Assert.Equal(1, PermissionsManager.CanEditAppointmentForClient(closed))
     End Sub
 
     <Fact>
