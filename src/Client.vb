@@ -277,28 +277,28 @@ Public Class Client
 
     <NonPersistent()> ReadOnly Property DOBYear() As Integer
         Get
-            If IsDBNull(DateOfBirth) Then Return 0
+            If DateOfBirth = Date.MinValue Then Return 0
             Return DateOfBirth.Year
         End Get
     End Property
 
     <NonPersistent()> ReadOnly Property DOBMonth() As Integer
         Get
-            If IsDBNull(DateOfBirth) Then Return 0
+            If DateOfBirth = Date.MinValue Then Return 0
             Return DateOfBirth.Month
         End Get
     End Property
 
     <NonPersistent()> ReadOnly Property DOBDay() As Integer
         Get
-            If IsDBNull(DateOfBirth) Then Return 0
+            If DateOfBirth = Date.MinValue Then Return 0
             Return DateOfBirth.Day
         End Get
     End Property
 
     Public Shared Function CalculateAge(ByVal birth As Date) As Long
         Dim Result As Long
-        If IsDBNull(birth) Then Return 0
+        If birth = Date.MinValue Then Return 0
 
         Result = DateDiff(DateInterval.Year, birth, Date.Now)
         ' DateDiff counts year boundaries crossed, not whole years lived, so one is taken off

@@ -675,25 +675,25 @@ Public Class Address
 
     Public ReadOnly Property TypeOfAddress As String
         Get
-            Return fAddressType.AddressType_
+            Return If(fAddressType Is Nothing, "", fAddressType.AddressType_)
         End Get
     End Property
 
     Public ReadOnly Property PostalCode As String
         Get
-            Return m_postcode.Postcode_
+            Return If(m_postcode Is Nothing, "", m_postcode.Postcode_)
         End Get
     End Property
 
     Public ReadOnly Property Suburb As String
         Get
-            Return m_postcode.Suburb
+            Return If(m_postcode Is Nothing, "", m_postcode.Suburb)
         End Get
     End Property
 
     Public ReadOnly Property StateRegion As String
         Get
-            Return m_postcode.StateText
+            Return If(m_postcode Is Nothing, "", m_postcode.StateText)
         End Get
     End Property
 

@@ -75,6 +75,9 @@ Public Class ClientRecordTests
                          client.Ethnicity & client.BenefitType & client.GetHealthFundName())
             Assert.Equal("(None)", client.MobilePhoneNumbers)
             Assert.Equal({"", ""}, client.GetHomeAddress().Cast(Of String)())
+            Assert.Equal({0L, 0, 0, 0}, {client.ClientAge, client.DOBYear, client.DOBMonth, client.DOBDay})
+            Dim address As New Address(uow) With {.Client = client, .AddressLine1 = "No postcode"}
+            Assert.Equal("", address.TypeOfAddress & address.PostalCode & address.Suburb & address.StateRegion)
         End Using
     End Sub
 
